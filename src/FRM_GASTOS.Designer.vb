@@ -1,0 +1,189 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FRM_GASTOS
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FRM_GASTOS))
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Me.TXT_BUSCAR = New System.Windows.Forms.TextBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.TextBox2 = New System.Windows.Forms.TextBox
+        Me.GRID_GASTOS = New System.Windows.Forms.DataGridView
+        Me.TST_BOTONERA = New System.Windows.Forms.ToolStrip
+        Me.CMD_SALIR = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
+        Me.CMD_NUEVO = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripLabel4 = New System.Windows.Forms.ToolStripLabel
+        CType(Me.GRID_GASTOS, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TST_BOTONERA.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'TXT_BUSCAR
+        '
+        Me.TXT_BUSCAR.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TXT_BUSCAR.Location = New System.Drawing.Point(118, 123)
+        Me.TXT_BUSCAR.Name = "TXT_BUSCAR"
+        Me.TXT_BUSCAR.Size = New System.Drawing.Size(802, 20)
+        Me.TXT_BUSCAR.TabIndex = 15
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.SteelBlue
+        Me.Label2.Location = New System.Drawing.Point(12, 123)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(100, 16)
+        Me.Label2.TabIndex = 17
+        Me.Label2.Text = "Buscar gasto:"
+        '
+        'TextBox2
+        '
+        Me.TextBox2.BackColor = System.Drawing.Color.PowderBlue
+        Me.TextBox2.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.TextBox2.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBox2.ForeColor = System.Drawing.Color.DarkGreen
+        Me.TextBox2.Location = New System.Drawing.Point(15, 59)
+        Me.TextBox2.Multiline = True
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New System.Drawing.Size(905, 45)
+        Me.TextBox2.TabIndex = 18
+        Me.TextBox2.TabStop = False
+        Me.TextBox2.Text = resources.GetString("TextBox2.Text")
+        '
+        'GRID_GASTOS
+        '
+        Me.GRID_GASTOS.AllowUserToAddRows = False
+        Me.GRID_GASTOS.AllowUserToDeleteRows = False
+        Me.GRID_GASTOS.AllowUserToResizeColumns = False
+        Me.GRID_GASTOS.AllowUserToResizeRows = False
+        Me.GRID_GASTOS.BackgroundColor = System.Drawing.Color.Ivory
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle1.ForeColor = System.Drawing.Color.SteelBlue
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.GRID_GASTOS.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.GRID_GASTOS.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.GRID_GASTOS.Location = New System.Drawing.Point(17, 158)
+        Me.GRID_GASTOS.Name = "GRID_GASTOS"
+        Me.GRID_GASTOS.ReadOnly = True
+        Me.GRID_GASTOS.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.GRID_GASTOS.RowHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.GRID_GASTOS.RowHeadersVisible = False
+        Me.GRID_GASTOS.RowHeadersWidth = 25
+        Me.GRID_GASTOS.Size = New System.Drawing.Size(905, 488)
+        Me.GRID_GASTOS.TabIndex = 587
+        '
+        'TST_BOTONERA
+        '
+        Me.TST_BOTONERA.BackgroundImage = Global.ERP_OPTICAS.My.Resources.Iconos.button
+        Me.TST_BOTONERA.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.TST_BOTONERA.CanOverflow = False
+        Me.TST_BOTONERA.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.TST_BOTONERA.ImageScalingSize = New System.Drawing.Size(36, 36)
+        Me.TST_BOTONERA.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CMD_SALIR, Me.ToolStripSeparator1, Me.CMD_NUEVO, Me.ToolStripSeparator2, Me.ToolStripLabel4})
+        Me.TST_BOTONERA.Location = New System.Drawing.Point(0, 0)
+        Me.TST_BOTONERA.MaximumSize = New System.Drawing.Size(1024, 46)
+        Me.TST_BOTONERA.Name = "TST_BOTONERA"
+        Me.TST_BOTONERA.Size = New System.Drawing.Size(934, 43)
+        Me.TST_BOTONERA.TabIndex = 13
+        '
+        'CMD_SALIR
+        '
+        Me.CMD_SALIR.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.CMD_SALIR.Image = Global.ERP_OPTICAS.My.Resources.Iconos._37_Salir
+        Me.CMD_SALIR.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.CMD_SALIR.Name = "CMD_SALIR"
+        Me.CMD_SALIR.Size = New System.Drawing.Size(69, 40)
+        Me.CMD_SALIR.Text = "Salir"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 43)
+        '
+        'CMD_NUEVO
+        '
+        Me.CMD_NUEVO.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.CMD_NUEVO.Image = Global.ERP_OPTICAS.My.Resources.Iconos._20_Nuevo
+        Me.CMD_NUEVO.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.CMD_NUEVO.Name = "CMD_NUEVO"
+        Me.CMD_NUEVO.Size = New System.Drawing.Size(143, 40)
+        Me.CMD_NUEVO.Text = "Crear nuevo gasto"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 43)
+        '
+        'ToolStripLabel4
+        '
+        Me.ToolStripLabel4.Name = "ToolStripLabel4"
+        Me.ToolStripLabel4.Size = New System.Drawing.Size(362, 40)
+        Me.ToolStripLabel4.Text = "Utilice las opciones del menu para realizar las operaciones deseadas"
+        '
+        'FRM_GASTOS
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.PowderBlue
+        Me.ClientSize = New System.Drawing.Size(934, 658)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.GRID_GASTOS)
+        Me.Controls.Add(Me.TextBox2)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.TXT_BUSCAR)
+        Me.Controls.Add(Me.TST_BOTONERA)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.MaximizeBox = False
+        Me.Name = "FRM_GASTOS"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Ingresos/Gastos"
+        CType(Me.GRID_GASTOS, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TST_BOTONERA.ResumeLayout(False)
+        Me.TST_BOTONERA.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents TST_BOTONERA As System.Windows.Forms.ToolStrip
+    Friend WithEvents CMD_SALIR As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CMD_NUEVO As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel4 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TXT_BUSCAR As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents GRID_GASTOS As System.Windows.Forms.DataGridView
+End Class
