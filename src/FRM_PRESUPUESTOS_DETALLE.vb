@@ -573,18 +573,18 @@ Public Class FRM_PRESUPUESTOS_DETALLE
         'SI NO SE ADMITE, SE BORRA, QUE NO SE ENTERE EL USUARIO...
         If GRID_LINEAS.CurrentCell.ColumnIndex = 4 Then
             If Not IsNumeric(e.KeyChar) And e.KeyChar <> Microsoft.VisualBasic.Chr(Keys.Back) And e.KeyChar <> "-" Then
-                e.KeyChar = Microsoft.VisualBasic.Chr(Keys.Null)
+                e.KeyChar = Microsoft.VisualBasic.Chr(Keys.None)
             End If
             If e.KeyChar = "-" Then
                 If DirectCast(sender, TextBox).Text.Length > 0 Then
-                    e.KeyChar = Microsoft.VisualBasic.Chr(Keys.Null)
+                    e.KeyChar = Microsoft.VisualBasic.Chr(Keys.None)
                 End If
             End If
         End If
 
         If GRID_LINEAS.CurrentCell.ColumnIndex = 7 Then
             If Not IsNumeric(e.KeyChar) And e.KeyChar <> Microsoft.VisualBasic.Chr(Keys.Back) Then
-                e.KeyChar = Microsoft.VisualBasic.Chr(Keys.Null)
+                e.KeyChar = Microsoft.VisualBasic.Chr(Keys.None)
             End If
 
         End If
@@ -592,12 +592,12 @@ Public Class FRM_PRESUPUESTOS_DETALLE
 
         If GRID_LINEAS.CurrentCell.ColumnIndex = 5 Then
             If Not IsNumeric(e.KeyChar) And e.KeyChar <> Microsoft.VisualBasic.Chr(Keys.Back) And e.KeyChar <> "," Then
-                e.KeyChar = Microsoft.VisualBasic.Chr(Keys.Null)
+                e.KeyChar = Microsoft.VisualBasic.Chr(Keys.None)
             End If
 
             If e.KeyChar = "," Then
-                If DirectCast(sender, TextBox).Text.Length = 0 Then e.KeyChar = Microsoft.VisualBasic.Chr(Keys.Null) 'PRIMER CARACTER NO PUEDE SER COMA
-                If InStr(DirectCast(sender, TextBox).Text, e.KeyChar) > 0 Then e.KeyChar = Microsoft.VisualBasic.Chr(Keys.Null) 'SI YA HAY UNA COMA SIN BORRAR LA SEGUNDA
+                If DirectCast(sender, TextBox).Text.Length = 0 Then e.KeyChar = Microsoft.VisualBasic.Chr(Keys.None) 'PRIMER CARACTER NO PUEDE SER COMA
+                If InStr(DirectCast(sender, TextBox).Text, e.KeyChar) > 0 Then e.KeyChar = Microsoft.VisualBasic.Chr(Keys.None) 'SI YA HAY UNA COMA SIN BORRAR LA SEGUNDA
             End If
         End If
 
@@ -796,7 +796,7 @@ Public Class FRM_PRESUPUESTOS_DETALLE
 
     Private Sub TXT_AD_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXT_AD.KeyPress
         If Not IsNumeric(e.KeyChar) And e.KeyChar <> Microsoft.VisualBasic.Chr(Keys.Back) Then
-            e.KeyChar = Microsoft.VisualBasic.Chr(Keys.Null)
+            e.KeyChar = Microsoft.VisualBasic.Chr(Keys.None)
         End If
     End Sub
 
