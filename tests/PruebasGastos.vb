@@ -1,0 +1,80 @@
+Imports ERP_OPTICAS
+
+''' <summary>Ingresos y gastos (FRM_GASTOS, FRM_GASTOS_DETALLE) y cobros de una deuda.</summary>
+Public Class PruebasGastos
+    Inherits Programa
+
+    Private Shared Sub Movimiento(ByVal DESCRIPCION As String, ByVal IMPORTE As String, ByVal INGRESO As Boolean)
+        AlAbrir(Of FRM_GASTOS_DETALLE)(Sub(D)
+                                           D.TXT_DESCRIPCION.Text = DESCRIPCION
+                                           D.TXT_IMPORTE.Text = IMPORTE
+                                           D.RB_INGRESO.Checked = INGRESO
+                                           D.RB_GASTO.Checked = Not INGRESO
+                                           D.CMB_FPAGO.SelectedValue = 2L
+                                           Pulsar(D.CMD_GUARDAR)
+                                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Nuevo_gasto_e_ingreso_se_listan_con_su_signo_y_se_editan_y_borran()
+        Dim G = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_GASTOS
+        G.Show()
+        Movimiento("ALQUILER", "500,25", False)
+        Pulsar(G.CMD_NUEVO)
+        Movimiento("VENTA MOSTRADOR", "80", True)
+        Pulsar(G.CMD_NUEVO)
+        Dim TOTALES = G.GRID_GASTOS.Rows.Cast(Of DataGridViewRow).ToDictionary(Function(R) CStr(R.Cells("DESCRIPCION").Value), Function(R) CDbl(R.Cells("TOTAL").Value))
+        Assert.Equal(-500.25, TOTALES("ALQUILER"))
+        Assert.Equal(80.0, TOTALES("VENTA MOSTRADOR"))
+        Assert.Equal(2L, LNG_SCALAR("SELECT FPAGO FROM TBL_GASTOS WHERE DESCRIPCION = 'ALQUILER'"))
+
+        Dim LID As Long = LNG_SCALAR("SELECT ID FROM TBL_GASTOS WHERE DESCRIPCION = 'VENTA MOSTRADOR'")
+        AlAbrir(Of FRM_GASTOS_DETALLE)(Sub(D)
+                                           Assert.Equal("80,00 €", D.TXT_IMPORTE.Text)
+                                           D.TXT_IMPORTE.Text = "90"
+                                           Pulsar(D.CMD_GUARDAR)
+                                       End Sub)
+        Global.ERP_OPTICAS.My.MyProject.Forms.FRM_GASTOS_DETALLE.Ficha(1, LID)
+        Assert.Equal(90.0, DBL_SCALAR("SELECT IMPORTE FROM TBL_GASTOS WHERE ID = " & LID))
+
+        Dim RELOJ = ContestarMensajes(DialogResult.Yes)
+        AlAbrir(Of FRM_GASTOS_DETALLE)(Sub(D) Pulsar(D.CMD_ELIMINAR))
+        Global.ERP_OPTICAS.My.MyProject.Forms.FRM_GASTOS_DETALLE.Ficha(1, LID)
+        RELOJ.Stop()
+        Assert.Equal(1L, LNG_SCALAR("SELECT ELIMINADO FROM TBL_GASTOS WHERE ID = " & LID))
+        G.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Movimiento_sin_importe_no_se_guarda()
+        Dim RELOJ = ContestarMensajes()
+        AlAbrir(Of FRM_GASTOS_DETALLE)(Sub(D)
+                                           D.TXT_DESCRIPCION.Text = "SIN IMPORTE"
+                                           Pulsar(D.CMD_GUARDAR)
+                                           Pulsar(D.CMD_SALIR)
+                                       End Sub)
+        Global.ERP_OPTICAS.My.MyProject.Forms.FRM_GASTOS_DETALLE.Ficha(2, 0)
+        RELOJ.Stop()
+        Assert.Equal(0L, LNG_SCALAR("SELECT COUNT(*) FROM TBL_GASTOS"))
+        Assert.Contains("EL CAMPO IMPORTE NO PUEDE VALER 0 ... ", MENSAJES)
+    End Sub
+
+    <Fact>
+    Public Sub Cobro_de_una_deuda_sigue_pagado_y_pendiente()
+        SQL_QUERY("INSERT INTO TBL_CLIENTES (CODIGO, NOMBRE, ELIMINADO) VALUES ('00001', 'EVA', 0)")
+        SQL_QUERY("INSERT INTO TBL_DEUDAS (FECHA_IMPAGO, ID_CLIENTE, CONCEPTO, IMPORTE, PAGADO, PENDIENTE, RECIBIDO, ENTREGADO, COMPLETADO, DEUDA, ELIMINADO) VALUES (DATE(), 2, 'GAFAS', 100, 0, 100, 0, 0, 0, 2, 0)")
+        SQL_QUERY("INSERT INTO TBL_DEUDAS_LINEAS (ID_DEUDA, ID_REFERENCIA, COD_REFERENCIA, DESCRIPCION, CANTIDAD, PRECIO, IVA, DESCUENTO, EMPLEADO, ELIMINADO) VALUES (1, 0, 'X', 'GAFAS', 1, 100, 3, 0, 1, 0)")
+        Dim PENDIENTE As String = ""
+        AlAbrir(Of FRM_IMPAGADOS_DETALLE)(Sub(D)
+                                              Movimiento("COBRO GAFAS", "30", True)
+                                              Pulsar(D.CMD_RECIBO)
+                                              PENDIENTE = D.TXT_PENDIENTE.Text
+                                              Pulsar(D.CMD_SALIR)
+                                          End Sub)
+        Global.ERP_OPTICAS.My.MyProject.Forms.FRM_IMPAGADOS_DETALLE.Ficha(1, 1)
+        Assert.Equal("70,00 €", PENDIENTE)
+        Assert.Equal(1L, LNG_SCALAR("SELECT IMPAGO FROM TBL_GASTOS WHERE DESCRIPCION = 'COBRO GAFAS'"))
+        Assert.Equal(30.0, DBL_SCALAR("SELECT PAGADO FROM TBL_DEUDAS WHERE ID = 1"))
+        Assert.Equal(70.0, DBL_SCALAR("SELECT PENDIENTE FROM TBL_DEUDAS WHERE ID = 1"))
+    End Sub
+End Class
