@@ -84,10 +84,10 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
                 Dim TABLA As String = CLAUSULA.Groups(1).Value
                 Dim CAMPO As String = "[" & CLAUSULA.Groups(2).Value & "]"
                 If Not FILTROS.ContainsKey(TABLA) Then FILTROS(TABLA) = New List(Of String)
-                If CLAUSULA.Groups(6).Success Then
-                    FILTROS(TABLA).Add(CAMPO & " = " & CLAUSULA.Groups(6).Value)
+                If CLAUSULA.Groups(5).Success Then
+                    FILTROS(TABLA).Add(CAMPO & " = " & CLAUSULA.Groups(5).Value)
                 Else
-                    FILTROS(TABLA).Add(CAMPO & " >= " & FECHA(CLAUSULA.Groups(4).Value) & " AND " & CAMPO & " <= " & FECHA(CLAUSULA.Groups(5).Value))
+                    FILTROS(TABLA).Add(CAMPO & " >= " & FECHA(CLAUSULA.Groups(3).Value) & " AND " & CAMPO & " <= " & FECHA(CLAUSULA.Groups(4).Value))
                 End If
             Next
             Dim VISTAS As New List(Of DataView)

@@ -62,7 +62,7 @@ Namespace Global.System.Data.OleDb
         Implements IDisposable
 
         Private ReadOnly SQL As String
-        Private ReadOnly CONEXION As OleDbConnection
+        Friend ReadOnly CONEXION As OleDbConnection
         Public CommandTimeout As Integer = 30
         Public ReadOnly Parameters As New OleDbParameterCollection
 
@@ -165,11 +165,16 @@ Namespace Global.System.Data.OleDb
             COMANDO = New OleDbCommand(SQL, CN)
         End Sub
 
+        ' As in ADO.NET, a closed connection is opened for the fill and closed again.
         Public Function Fill(ByVal DS As DataSet, Optional ByVal TABLA As String = "Table") As Integer
+            Dim ABRIR As Boolean = COMANDO.CONEXION.SQLITE Is Nothing
             Try
+                If ABRIR Then COMANDO.CONEXION.Open()
                 Return New SqliteDataAdapter(COMANDO.COMANDO).Fill(DS, TABLA)
             Catch EX As SqliteException
                 Throw New OleDbException(EX.Message, EX)
+            Finally
+                If ABRIR Then COMANDO.CONEXION.Dispose()
             End Try
         End Function
 

@@ -15,7 +15,7 @@ Imports System.Reflection
 <Assembly: System.Reflection.AssemblyCompanyAttribute("ERP_OPTICAS"),  _
  Assembly: System.Reflection.AssemblyConfigurationAttribute("Debug"),  _
  Assembly: System.Reflection.AssemblyFileVersionAttribute("1.0.0.0"),  _
- Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+2027660409926bc84945adddb4659132de80c35b"),  _
+ Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+1a9a16f001ffca9619311975642995e95254c398"),  _
  Assembly: System.Reflection.AssemblyProductAttribute("ERP_OPTICAS"),  _
  Assembly: System.Reflection.AssemblyTitleAttribute("ERP_OPTICAS"),  _
  Assembly: System.Reflection.AssemblyVersionAttribute("1.0.0.0"),  _

@@ -1,0 +1,29 @@
+Imports ERP_OPTICAS
+
+''' <summary>FRM_REPORTS.FICHA muestra en el visor solo las filas que la fórmula selecciona.</summary>
+Public Class PruebasInformes
+    Inherits Programa
+
+    Private Shared Function Filas(ByVal TABLA As String) As Integer
+        Dim VISOR = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_REPORTS.CRVISOR
+        Dim PAGINA = VISOR.Controls.OfType(Of System.Windows.Forms.TabControl).Single.TabPages.Cast(Of TabPage).Single(Function(P) P.Text = TABLA)
+        Return CType(PAGINA.Controls.OfType(Of DataGridView).Single.DataSource, DataView).Count
+    End Function
+
+    <Fact>
+    Public Sub Listado_de_tickets_muestra_solo_los_del_periodo()
+        For Each FILA In {"'00000001', #03/01/2026#, 2", "'00000002', #03/20/2026#, 2", "'00000003', #05/01/2026#, 2", "'00000001', #03/10/2026#, 1"}
+            SQL_QUERY("INSERT INTO TBL_FACTURAS_CABECERAS (NUMERO, FECHA, TIPO, CLIENTE, FPAGO, DEUDA, ELIMINADO) VALUES (" & FILA & ", 1, 1, 0, 0)")
+        Next
+        Dim RELOJ = ContestarMensajes()
+        FRM_REPORTS_FICHA("LISTADO FACTURAS.RPT", "{CS_REPORT_FACTURAS.LETRA} = 'T' AND {CS_REPORT_FACTURAS.FECHA} in DateTime (2026, 03, 01, 00, 00, 00) to DateTime (2026, 03, 31, 23, 59, 59)")
+        RELOJ.Stop()
+        Assert.Equal("", String.Join("|", MENSAJES))
+        Assert.Equal(2, Filas("CS_REPORT_FACTURAS"))
+        Global.ERP_OPTICAS.My.MyProject.Forms.FRM_REPORTS.Dispose()
+    End Sub
+
+    Private Shared Sub FRM_REPORTS_FICHA(ByVal INFORME As String, ByVal CRITERIO As String)
+        Global.ERP_OPTICAS.My.MyProject.Forms.FRM_REPORTS.FICHA(INFORME, CRITERIO, False, False, 1, "", False)
+    End Sub
+End Class
