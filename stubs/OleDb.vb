@@ -221,6 +221,7 @@ Namespace Global.System.Data.OleDb
 
         Private Shared Function FECHA(ByVal VALOR As Object) As Object
             If VALOR Is Nothing OrElse IsDBNull(VALOR) Then Return Nothing
+            If TypeOf VALOR Is Date Then Return VALOR
             Dim D As Date
             If Date.TryParse(VALOR.ToString, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, D) Then Return D
             Return Nothing

@@ -1,0 +1,45 @@
+Imports ERP_OPTICAS
+
+''' <summary>Envíos SMS contra el sustituto de la pasarela (stubs/servidor), al que se llega por proxy.</summary>
+Public Class PruebasSMS
+    Inherits Programa
+    Implements IDisposable
+
+    Private ReadOnly PASARELA As New SERVIDOR.SMS
+
+    Public Sub New()
+        PASARELA.CUENTAS("OPTICA") = "CLAVE"
+        PASARELA.CREDITOS("OPTICA") = 5
+        PASARELA.ENVIADOS = IO.Path.Combine(IO.Path.GetDirectoryName(STR_DBASE), "sms.txt")
+        PASARELA.Iniciar(18089)
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:18089")
+        SQL_QUERY("UPDATE TBL_AUX_SMS SET USUARIO = 'OPTICA', CONTRASEÑA = 'CLAVE', REMITENTE = 'OPTICA1', MENSAJE = 'FELICIDADES'")
+        SQL_QUERY("INSERT INTO TBL_CLIENTES (CODIGO, NOMBRE, MOVIL, ENVIAR, FECHA_NACIMIENTO, ELIMINADO) VALUES ('00001', 'ANA', '600111222', -1, " & SQL_FORMATO("01/01/1980", 1) & ", 0)")
+        SQL_QUERY("INSERT INTO TBL_CLIENTES (CODIGO, NOMBRE, MOVIL, ENVIAR, FECHA_NACIMIENTO, ELIMINADO) VALUES ('00002', 'LUIS', '611222333', -1, " & SQL_FORMATO(Today.AddYears(-30).ToShortDateString, 1) & ", 0)")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        PASARELA.Parar()
+    End Sub
+
+    <Fact>
+    Public Sub Campana_llega_a_la_pasarela_y_baja_el_credito()
+        LNG_CREDITO = CONSULTAR_CREDITO()
+        Assert.Equal(5L, LNG_CREDITO)
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_SMS
+        Dim RELOJ = ContestarMensajes(DialogResult.Yes)
+        F.Show()
+        Pulsar(F.CMD_BUSCAR)
+        Assert.Equal(2, F.GRID_CLIENTES.Rows.Count)
+        F.GRID_CLIENTES.SelectAll()
+        Pulsar(F.CMD_ASIGNAR)
+        F.TXT_MENSAJE.Text = "REVISION GRATIS"
+        Pulsar(F.CMD_ENVIAR)
+        RELOJ.Stop()
+        F.Dispose()
+        Assert.Equal("", String.Join("|", MENSAJES))
+        Assert.Equal(3L, PASARELA.CREDITOS("OPTICA"))
+        Assert.Equal(2, IO.File.ReadAllLines(PASARELA.ENVIADOS).Count(Function(L) L.EndsWith(vbTab & "REVISION GRATIS")))
+    End Sub
+
+End Class
