@@ -227,12 +227,17 @@ Namespace Global.System.Data.OleDb
             Return Nothing
         End Function
 
+        ''' <summary>One part of a date value; NULL when the value is no date.</summary>
+        Private Shared Function PARTE(ByVal VALOR As Object, ByVal SELECTOR As Func(Of Date, Integer)) As Object
+            Dim D = FECHA(VALOR)
+            Return If(D Is Nothing, DBNull.Value, CObj(SELECTOR(CDate(D))))
+        End Function
+
         <SqliteFunction(Name:="YEAR", Arguments:=1, FuncType:=FunctionType.Scalar)>
         Public Class JetYear
             Inherits SqliteFunction
             Public Overrides Function Invoke(ByVal A() As Object) As Object
-                Dim D = FECHA(A(0))
-                Return If(D Is Nothing, DBNull.Value, CObj(CDate(D).Year))
+                Return PARTE(A(0), Function(D) D.Year)
             End Function
         End Class
 
@@ -240,8 +245,7 @@ Namespace Global.System.Data.OleDb
         Public Class JetMonth
             Inherits SqliteFunction
             Public Overrides Function Invoke(ByVal A() As Object) As Object
-                Dim D = FECHA(A(0))
-                Return If(D Is Nothing, DBNull.Value, CObj(CDate(D).Month))
+                Return PARTE(A(0), Function(D) D.Month)
             End Function
         End Class
 
@@ -249,8 +253,7 @@ Namespace Global.System.Data.OleDb
         Public Class JetDay
             Inherits SqliteFunction
             Public Overrides Function Invoke(ByVal A() As Object) As Object
-                Dim D = FECHA(A(0))
-                Return If(D Is Nothing, DBNull.Value, CObj(CDate(D).Day))
+                Return PARTE(A(0), Function(D) D.Day)
             End Function
         End Class
 
