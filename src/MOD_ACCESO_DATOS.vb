@@ -527,7 +527,7 @@ Module MOD_ACCESO_DATOS
                 Return 0
             End If
             Return CM.ExecuteScalar
-        Catch EX As SqlException
+        Catch EX As Exception
             Return -1
         Finally
             CN.Dispose()

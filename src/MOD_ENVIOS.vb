@@ -46,6 +46,7 @@ Module MOD_ENVIOS
             REQUEST = WebRequest.Create(URL)
             READER = New StreamReader(REQUEST.GetResponse().GetResponseStream())
             RETURN_CREDITO = READER.ReadLine
+            READER.Dispose()
 
             If RETURN_CREDITO > 0 Then
                 CONSULTAR_CREDITO = RETURN_CREDITO

@@ -99,9 +99,12 @@ Namespace Global.System.Data.OleDb
             End Try
         End Function
 
+        ' Jet lets the code write while it reads: the rows are read at once, so no lock is held.
         Public Function ExecuteReader() As OleDbDataReader
             Try
-                Return New OleDbDataReader(COMANDO.ExecuteReader())
+                Dim TABLA As New DataTable
+                Call New SqliteDataAdapter(COMANDO).Fill(TABLA)
+                Return New OleDbDataReader(TABLA.CreateDataReader())
             Catch EX As SqliteException
                 Throw New OleDbException(EX.Message, EX)
             End Try
@@ -114,9 +117,9 @@ Namespace Global.System.Data.OleDb
     Public Class OleDbDataReader
         Implements IDisposable
 
-        Private ReadOnly LECTOR As SqliteDataReader
+        Private ReadOnly LECTOR As DataTableReader
 
-        Friend Sub New(ByVal DR As SqliteDataReader)
+        Friend Sub New(ByVal DR As DataTableReader)
             LECTOR = DR
         End Sub
 

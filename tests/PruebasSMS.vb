@@ -42,4 +42,40 @@ Public Class PruebasSMS
         Assert.Equal(2, IO.File.ReadAllLines(PASARELA.ENVIADOS).Count(Function(L) L.EndsWith(vbTab & "REVISION GRATIS")))
     End Sub
 
+    <Fact>
+    Public Sub Al_iniciar_se_felicita_a_quien_cumple_anos_hoy()
+        SQL_QUERY("UPDATE TBL_AUX_SMS SET CUMPLEAÑOS = -1")
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_MAIN
+        F.INICIAR_PROGRAMA()
+        Dim LIMITE = Now.AddSeconds(60)
+        Do While F.BW_INICIALIZAR.IsBusy And Now < LIMITE
+            Application.DoEvents()
+        Loop
+        Assert.False(F.BW_INICIALIZAR.IsBusy)
+        Assert.True(F.MN_CONFIGURACIONES.Enabled)
+        Assert.Equal(4L, PASARELA.CREDITOS("OPTICA"))
+        Assert.Equal({"611222333" & vbTab & "FELICIDADES"}, IO.File.ReadAllLines(PASARELA.ENVIADOS).Select(Function(L) String.Join(vbTab, L.Split(vbTab).Skip(3))))
+        Assert.Equal(-1L, LNG_SCALAR("SELECT ENVIADO FROM TBL_SMS_CUMPLEAÑOS WHERE ID_CLIENTE = (SELECT ID FROM TBL_CLIENTES WHERE NOMBRE = 'LUIS')"))
+    End Sub
+
+    <Fact>
+    Public Sub Con_la_clave_mal_no_hay_credito_y_no_se_envia()
+        SQL_QUERY("UPDATE TBL_AUX_SMS SET CONTRASEÑA = 'OTRA'")
+        LNG_CREDITO = CONSULTAR_CREDITO()
+        Assert.Equal(0L, LNG_CREDITO)
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_SMS
+        Dim RELOJ = ContestarMensajes(DialogResult.No)
+        F.Show()
+        Pulsar(F.CMD_BUSCAR)
+        F.GRID_CLIENTES.SelectAll()
+        Pulsar(F.CMD_ASIGNAR)
+        F.TXT_MENSAJE.Text = "REVISION GRATIS"
+        Pulsar(F.CMD_ENVIAR)
+        RELOJ.Stop()
+        F.Dispose()
+        Assert.Equal({"DEBE DISPONER DE CREDITOS SMS PARA REALIZAR UN ENVIO. ¿DESEA SOLICITAR CREDITO SMS AHORA?"}, MENSAJES)
+        Assert.False(IO.File.Exists(PASARELA.ENVIADOS))
+        Assert.Equal(5L, PASARELA.CREDITOS("OPTICA"))
+    End Sub
+
 End Class

@@ -59,10 +59,12 @@ Public Class SMS
             Next
         End If
         SyncLock Me
-            If Not P.ContainsKey("login") Or Not P.ContainsKey("password") Then Return "901"
-            If Not CUENTAS.ContainsKey(P("login")) OrElse CUENTAS(P("login")) <> P("password") Then Return "1005"
+            ' A credit query that fails answers the code negated, so that it is never read as credit.
+            Dim SIGNO As String = If(P.ContainsKey("consulta"), "-", "")
+            If Not P.ContainsKey("login") Or Not P.ContainsKey("password") Then Return SIGNO & "901"
+            If Not CUENTAS.ContainsKey(P("login")) OrElse CUENTAS(P("login")) <> P("password") Then Return SIGNO & "1005"
             Dim LOGIN As String = P("login")
-            If P.ContainsKey("consulta") Then Return If(P("consulta") = "creditos", CREDITOS(LOGIN).ToString, "901")
+            If P.ContainsKey("consulta") Then Return If(P("consulta") = "creditos", CREDITOS(LOGIN).ToString, "-901")
             For Each CAMPO In {"origen", "destino", "mensaje"}
                 If Not P.ContainsKey(CAMPO) OrElse P(CAMPO) = "" Then Return "901"
             Next
