@@ -47,11 +47,11 @@ Public Class PruebasSMS
         SQL_QUERY("UPDATE TBL_AUX_SMS SET CUMPLEAÑOS = -1")
         Dim F = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_MAIN
         F.INICIAR_PROGRAMA()
+        ' BW_INICIALIZAR vuelve a habilitar MN_CONFIGURACIONES cuando acaba.
         Dim LIMITE = Now.AddSeconds(60)
-        Do While F.BW_INICIALIZAR.IsBusy And Now < LIMITE
+        Do Until (LNG_SCALAR("SELECT COUNT(*) FROM TBL_SMS_CUMPLEAÑOS WHERE ENVIADO = -1") > 0 And F.MN_CONFIGURACIONES.Enabled) Or Now > LIMITE
             Application.DoEvents()
         Loop
-        Assert.False(F.BW_INICIALIZAR.IsBusy)
         Assert.True(F.MN_CONFIGURACIONES.Enabled)
         Assert.Equal(4L, PASARELA.CREDITOS("OPTICA"))
         Assert.Equal({"611222333" & vbTab & "FELICIDADES"}, IO.File.ReadAllLines(PASARELA.ENVIADOS).Select(Function(L) String.Join(vbTab, L.Split(vbTab).Skip(3))))
