@@ -7,7 +7,7 @@ Public Class FRM_DIETARIO
     Dim FILA As Integer
 
     Private Sub FRM_DIETARIO_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        Me.FormBorderStyle = FormBorderStyle.None
+        If Me.FormBorderStyle <> FormBorderStyle.None Then Me.FormBorderStyle = FormBorderStyle.None
     End Sub
 
     Private Sub CMD_SALIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_SALIR.Click

@@ -3,7 +3,7 @@ Public Class FRM_PRESUPUESTOS
     Dim SQL_FORM As String
 
     Private Sub FRM_PRESUPUESTOS_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
+        If Me.FormBorderStyle <> Windows.Forms.FormBorderStyle.None Then Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
     End Sub
     Private Sub CMD_SALIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_SALIR.Click
         Me.Dispose()

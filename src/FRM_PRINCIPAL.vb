@@ -6,10 +6,6 @@ Imports System.Data.OleDb
 ''' </summary>
 Public Class FRM_PRINCIPAL
 
-    Private Sub FRM_PRINCIPAL_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
-    End Sub
-
     Private Sub FRM_PRINCIPAL_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ASIGNAR_COLOR_FORM(Me)
         TXT_CREDITO_SMS.Text = LNG_CREDITO.ToString

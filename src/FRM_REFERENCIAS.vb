@@ -9,7 +9,7 @@ Public Class FRM_REFERENCIAS
 
     '------------------------------------------------------------------------------
     Private Sub FRM_REFERENCIAS_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
-        Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
+        If Me.FormBorderStyle <> Windows.Forms.FormBorderStyle.None Then Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
     End Sub
 
     '------------------------------------------------------------------------------

@@ -13,7 +13,7 @@ Public Class FRM_REPORTS
 
     Private Sub FRM_REPORTS_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Every resize, including the maximized start, removes the border set in the designer.
-        Me.FormBorderStyle = FormBorderStyle.None
+        If Me.FormBorderStyle <> FormBorderStyle.None Then Me.FormBorderStyle = FormBorderStyle.None
     End Sub
 
     Private Sub FRM_REPORTS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -13,7 +13,7 @@ Public Class FRM_SMS
 #Region "EVENTOS FORMULARIO"
     Private Sub FRM_CLIENTES_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' Any resize removes the window border.
-        Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
+        If Me.FormBorderStyle <> Windows.Forms.FormBorderStyle.None Then Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
     End Sub
     Private Sub CMD_SALIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_SALIR.Click
         Me.Dispose()

@@ -6,7 +6,7 @@ Public Class FRM_VENCIMIENTOS
 
     Private Sub FRM_VENCIMIENTOS_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
-        Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
+        If Me.FormBorderStyle <> Windows.Forms.FormBorderStyle.None Then Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
 
     End Sub
 
