@@ -58,7 +58,7 @@ Public Class FRM_EMPRESA
                 TXT_DNI.Text = STR_FORMATO(dr.Item("NIF").ToString.Trim, 6, 2)
 
                 CMB_EMPLEADOS.Text = STR_FORMATO(dr.Item("EMPLEADOS").ToString.Trim, 7, 2)
-                CMB_ACTIVIDAD.SelectedValue = STR_FILTRO(dr.Item("ACTIVIDAD").ToString.Trim)
+                CMB_ACTIVIDAD.SelectedValue = LNG_FILTRO(dr.Item("ACTIVIDAD").ToString.Trim)
 
                 TXT_GERENTE.Text = STR_FORMATO(dr.Item("GERENTE").ToString.Trim, 6, 2)
                 TXT_DOMICILIO.Text = STR_FORMATO(dr.Item("DIRECCION").ToString.Trim, 6, 2)

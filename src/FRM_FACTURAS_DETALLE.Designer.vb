@@ -414,13 +414,13 @@ Partial Class FRM_FACTURAS_DETALLE
         'id
         '
         Me.id.HeaderText = "id"
-        Me.id.Name = "id"
+        Me.id.Name = "ID"
         Me.id.Visible = False
         '
         'Id_referencia
         '
         Me.Id_referencia.HeaderText = "Id_referencia"
-        Me.Id_referencia.Name = "Id_referencia"
+        Me.Id_referencia.Name = "id_referencia"
         Me.Id_referencia.Visible = False
         '
         'Referencia
@@ -445,7 +445,7 @@ Partial Class FRM_FACTURAS_DETALLE
         Me.Cantidad.DefaultCellStyle = DataGridViewCellStyle6
         Me.Cantidad.HeaderText = "Cantidad"
         Me.Cantidad.MaxInputLength = 2
-        Me.Cantidad.Name = "Cantidad"
+        Me.Cantidad.Name = "cantidad"
         Me.Cantidad.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.Cantidad.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.Cantidad.Width = 70
@@ -458,7 +458,7 @@ Partial Class FRM_FACTURAS_DETALLE
         Me.precio.DefaultCellStyle = DataGridViewCellStyle2
         Me.precio.HeaderText = "Precio"
         Me.precio.MaxInputLength = 8
-        Me.precio.Name = "precio"
+        Me.precio.Name = "Precio"
         Me.precio.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.precio.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '
@@ -477,7 +477,7 @@ Partial Class FRM_FACTURAS_DETALLE
         Me.Dto.DefaultCellStyle = DataGridViewCellStyle3
         Me.Dto.HeaderText = "Dto"
         Me.Dto.MaxInputLength = 2
-        Me.Dto.Name = "Dto"
+        Me.Dto.Name = "dto"
         Me.Dto.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.Dto.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.Dto.Width = 70
@@ -485,7 +485,7 @@ Partial Class FRM_FACTURAS_DETALLE
         'Empleado
         '
         Me.Empleado.HeaderText = "Empleado"
-        Me.Empleado.Name = "Empleado"
+        Me.Empleado.Name = "empleado"
         Me.Empleado.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.Empleado.Width = 80
         '

@@ -57,7 +57,7 @@ Public Class FRM_FACTURAS_DETALLE
         RD_METALICO.Checked = True
         LID_FPAGO = 1
 
-        CMB_CLIENTE.SelectedValue = 1
+        CMB_CLIENTE.SelectedValue = 1L
         LBL_DEUDA.Visible = False
 
         GRID_LINEAS.Rows.Clear()
@@ -100,7 +100,7 @@ Public Class FRM_FACTURAS_DETALLE
 
         LLENAR_COMBO(CMB_CLIENTE, "SELECT * FROM CS_CLIENTES ORDER BY NOM", "NOM", "ID")
 
-        CMB_CLIENTE.SelectedValue = 1
+        CMB_CLIENTE.SelectedValue = 1L
 
         Dim i As Integer
 
@@ -127,7 +127,7 @@ Public Class FRM_FACTURAS_DETALLE
                 If rs3.Item("HORA") IsNot DBNull.Value Then
                     DTP_HORA.Text = STR_FORMATO(rs3.Item("HORA").ToString, 5, 2)
                 End If
-                CMB_CLIENTE.SelectedValue = DBL_FILTRO(rs3.Item("CLIENTE").ToString.Trim)
+                CMB_CLIENTE.SelectedValue = LNG_FILTRO(rs3.Item("CLIENTE").ToString.Trim)
 
 
                 LID_TIPO = rs3.Item("TIPO").ToString
@@ -596,7 +596,7 @@ Public Class FRM_FACTURAS_DETALLE
 
 
         If CMB_CLIENTE.Text = "" Then
-            CMB_CLIENTE.SelectedValue = 1
+            CMB_CLIENTE.SelectedValue = 1L
         End If
     End Sub
     Private Sub CALCULAR_TOTALES()
@@ -1004,7 +1004,7 @@ Public Class FRM_FACTURAS_DETALLE
         FRM_FACTURAS_CONFIGURACION.ShowDialog()
     End Sub
     Private Sub CMD_CLIENTE_DEPASO_Click(sender As Object, e As EventArgs) Handles CMD_CLIENTE_DEPASO.Click
-        CMB_CLIENTE.SelectedValue = 1
+        CMB_CLIENTE.SelectedValue = 1L
     End Sub
     Private Sub CMB_CLIENTE_SelectedValueChanged(sender As Object, e As EventArgs) Handles CMB_CLIENTE.SelectedValueChanged
         Dim LNG_DEUDAS As Long

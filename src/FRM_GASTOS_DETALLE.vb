@@ -45,7 +45,7 @@ Public Class FRM_GASTOS_DETALLE
         TXT_DESCRIPCION.Text = ""
         RB_GASTO.Checked = True
         TXT_IMPORTE.Text = ""
-        CMB_FPAGO.SelectedValue = 1
+        CMB_FPAGO.SelectedValue = 1L
     End Sub
 
     Private Sub CARGAR(ByVal LID As Long)

@@ -495,7 +495,7 @@ Partial Class FRM_IMPAGADOS_DETALLE
         'Empleado
         '
         Me.Empleado.HeaderText = "Empleado"
-        Me.Empleado.Name = "Empleado"
+        Me.Empleado.Name = "empleado"
         Me.Empleado.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.Empleado.Width = 80
         '
@@ -507,7 +507,7 @@ Partial Class FRM_IMPAGADOS_DETALLE
         Me.Dto.DefaultCellStyle = DataGridViewCellStyle1
         Me.Dto.HeaderText = "Dto"
         Me.Dto.MaxInputLength = 2
-        Me.Dto.Name = "Dto"
+        Me.Dto.Name = "dto"
         Me.Dto.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.Dto.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.Dto.Width = 70
@@ -527,7 +527,7 @@ Partial Class FRM_IMPAGADOS_DETALLE
         Me.precio.DefaultCellStyle = DataGridViewCellStyle2
         Me.precio.HeaderText = "Precio"
         Me.precio.MaxInputLength = 8
-        Me.precio.Name = "precio"
+        Me.precio.Name = "Precio"
         Me.precio.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.precio.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '
@@ -538,7 +538,7 @@ Partial Class FRM_IMPAGADOS_DETALLE
         Me.Cantidad.DefaultCellStyle = DataGridViewCellStyle3
         Me.Cantidad.HeaderText = "Cantidad"
         Me.Cantidad.MaxInputLength = 2
-        Me.Cantidad.Name = "Cantidad"
+        Me.Cantidad.Name = "cantidad"
         Me.Cantidad.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.Cantidad.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.Cantidad.Width = 70
@@ -561,13 +561,13 @@ Partial Class FRM_IMPAGADOS_DETALLE
         'Id_referencia
         '
         Me.Id_referencia.HeaderText = "Id_referencia"
-        Me.Id_referencia.Name = "Id_referencia"
+        Me.Id_referencia.Name = "id_referencia"
         Me.Id_referencia.Visible = False
         '
         'id
         '
         Me.id.HeaderText = "id"
-        Me.id.Name = "id"
+        Me.id.Name = "ID"
         Me.id.Visible = False
         '
         'GRID_LINEAS

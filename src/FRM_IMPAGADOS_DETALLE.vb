@@ -91,7 +91,7 @@ Public Class FRM_IMPAGADOS_DETALLE
         DTP_FECHA.Value = Today
         ' The client list loaded in CARGAR_COMBOS only has ID > 1, so this value is not one of its
         ' entries.
-        CMB_CLIENTE.SelectedValue = 1
+        CMB_CLIENTE.SelectedValue = 1L
         TXT_CONCEPTO.Text = ""
         RB_ACUENTA.Checked = True
         CHK_COMPLETADO.Checked = False
@@ -481,9 +481,11 @@ Public Class FRM_IMPAGADOS_DETALLE
         If GUARDAR() = False Then Exit Sub
 
         If GUARDAR_FACTURA() Then
-            ' This form is closed before the ticket form opens on the new ticket id.
-            Me.Dispose()
+            ' This form is hidden before the ticket form opens on the new ticket id, and closed
+            ' after it (under Mono a dialog opened after its owner is disposed ends at once).
+            Me.Hide()
             FRM_FACTURAS_DETALLE.Ficha(1, LID_FACTURA)
+            Me.Dispose()
         Else
             MsgBox("ERROR GUARDANDO EL TICKET A PARTIR DE LA DEUDA")
         End If

@@ -237,13 +237,13 @@ Partial Class FRM_PEDIDOS_DETALLE
         'id
         '
         Me.id.HeaderText = "id"
-        Me.id.Name = "id"
+        Me.id.Name = "ID"
         Me.id.Visible = False
         '
         'Id_referencia
         '
         Me.Id_referencia.HeaderText = "Id_referencia"
-        Me.Id_referencia.Name = "Id_referencia"
+        Me.Id_referencia.Name = "id_referencia"
         Me.Id_referencia.Visible = False
         '
         'Referencia
@@ -269,7 +269,7 @@ Partial Class FRM_PEDIDOS_DETALLE
         Me.Cantidad.DefaultCellStyle = DataGridViewCellStyle2
         Me.Cantidad.HeaderText = "Cantidad"
         Me.Cantidad.MaxInputLength = 2
-        Me.Cantidad.Name = "Cantidad"
+        Me.Cantidad.Name = "cantidad"
         Me.Cantidad.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.Cantidad.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.Cantidad.Width = 70
@@ -282,7 +282,7 @@ Partial Class FRM_PEDIDOS_DETALLE
         Me.Entregado.DefaultCellStyle = DataGridViewCellStyle3
         Me.Entregado.HeaderText = "Entregado"
         Me.Entregado.MaxInputLength = 2
-        Me.Entregado.Name = "Entregado"
+        Me.Entregado.Name = "entregado"
         Me.Entregado.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.Entregado.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.Entregado.Width = 80

@@ -65,7 +65,7 @@ Public Class FRM_PEDIDOS_DETALLE
 
             While RST_FORM.Read
                 If RST_FORM.Item("FECHA_PEDIDO") IsNot DBNull.Value Then DTP_FECHA.Text = STR_FORMATO(RST_FORM.Item("FECHA_PEDIDO").ToString, 1, 2)
-                CMB_PROVEEDOR.SelectedValue = DBL_FILTRO(RST_FORM.Item("ID_PROVEEDOR").ToString.Trim)
+                CMB_PROVEEDOR.SelectedValue = LNG_FILTRO(RST_FORM.Item("ID_PROVEEDOR").ToString.Trim)
                 If RST_FORM.Item("FECHA_ULTIMA") IsNot DBNull.Value Then DTP_FECHA_ENTREGA.Text = STR_FORMATO(RST_FORM.Item("FECHA_ULTIMA").ToString, 1, 2)
                 CHK_ENTREGADO.Checked = CBool(RST_FORM.Item("ENTREGADO").ToString.Trim)
             End While

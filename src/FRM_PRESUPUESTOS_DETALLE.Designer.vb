@@ -207,13 +207,13 @@ Partial Class FRM_PRESUPUESTOS_DETALLE
         'id
         '
         Me.id.HeaderText = "id"
-        Me.id.Name = "id"
+        Me.id.Name = "ID"
         Me.id.Visible = False
         '
         'Id_referencia
         '
         Me.Id_referencia.HeaderText = "Id_referencia"
-        Me.Id_referencia.Name = "Id_referencia"
+        Me.Id_referencia.Name = "id_referencia"
         Me.Id_referencia.Visible = False
         '
         'Referencia
@@ -236,7 +236,7 @@ Partial Class FRM_PRESUPUESTOS_DETALLE
         Me.Cantidad.DefaultCellStyle = DataGridViewCellStyle3
         Me.Cantidad.HeaderText = "Cantidad"
         Me.Cantidad.MaxInputLength = 2
-        Me.Cantidad.Name = "Cantidad"
+        Me.Cantidad.Name = "cantidad"
         Me.Cantidad.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.Cantidad.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.Cantidad.Width = 70
@@ -249,7 +249,7 @@ Partial Class FRM_PRESUPUESTOS_DETALLE
         Me.precio.DefaultCellStyle = DataGridViewCellStyle4
         Me.precio.HeaderText = "Precio"
         Me.precio.MaxInputLength = 8
-        Me.precio.Name = "precio"
+        Me.precio.Name = "Precio"
         Me.precio.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.precio.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '
@@ -268,7 +268,7 @@ Partial Class FRM_PRESUPUESTOS_DETALLE
         Me.Dto.DefaultCellStyle = DataGridViewCellStyle5
         Me.Dto.HeaderText = "Dto"
         Me.Dto.MaxInputLength = 2
-        Me.Dto.Name = "Dto"
+        Me.Dto.Name = "dto"
         Me.Dto.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.Dto.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.Dto.Width = 70
@@ -276,7 +276,7 @@ Partial Class FRM_PRESUPUESTOS_DETALLE
         'Empleado
         '
         Me.Empleado.HeaderText = "Empleado"
-        Me.Empleado.Name = "Empleado"
+        Me.Empleado.Name = "empleado"
         Me.Empleado.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.Empleado.Width = 80
         '

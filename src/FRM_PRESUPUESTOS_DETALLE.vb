@@ -48,7 +48,7 @@ Public Class FRM_PRESUPUESTOS_DETALLE
         Me.DTP_FECHA.Value = Today
         Me.DTP_HORA.Value = Now
         Me.DTP_FECHA_VTO.Value = DateAdd(DateInterval.Day, 15, Today)
-        Me.CMB_CLIENTE.SelectedValue = 1
+        Me.CMB_CLIENTE.SelectedValue = 1L
 
         Me.GRID_LINEAS.Rows.Clear()
 
@@ -119,7 +119,7 @@ Public Class FRM_PRESUPUESTOS_DETALLE
                 If Not ADAPTADOR("FECHA") Is DBNull.Value Then Me.DTP_FECHA.Text = STR_FORMATO(ADAPTADOR("FECHA").ToString, 1, 2)
                 If Not ADAPTADOR("HORA") Is DBNull.Value Then Me.DTP_HORA.Text = STR_FORMATO(ADAPTADOR("HORA").ToString, 5, 2)
                 If Not ADAPTADOR("FECHA_VTO") Is DBNull.Value Then Me.DTP_FECHA_VTO.Text = STR_FORMATO(ADAPTADOR("FECHA_VTO").ToString, 1, 2)
-                Me.CMB_CLIENTE.SelectedValue = DBL_FILTRO(ADAPTADOR("CLIENTE").ToString.Trim)
+                Me.CMB_CLIENTE.SelectedValue = LNG_FILTRO(ADAPTADOR("CLIENTE").ToString.Trim)
                 CARGAR_LINEAS(LID)
             End While
 
@@ -707,7 +707,7 @@ Public Class FRM_PRESUPUESTOS_DETALLE
 
 
     Private Sub CMD_CLIENTE_DEPASO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_CLIENTE_DEPASO.Click
-        CMB_CLIENTE.SelectedValue = 1 'EL CLIENTE 1 SIEMPRE ES EL CLIENTE DE PASO
+        CMB_CLIENTE.SelectedValue = 1L 'EL CLIENTE 1 SIEMPRE ES EL CLIENTE DE PASO
     End Sub
 
     Private Sub CMD_CREAR_TICKET_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_CREAR_TICKET.Click
@@ -722,8 +722,9 @@ Public Class FRM_PRESUPUESTOS_DETALLE
         If Not GUARDAR() Then Exit Sub
 
         If GUARDAR_FACTURA() Then
-            Me.Dispose()
+            Me.Hide()
             FRM_FACTURAS_DETALLE.Ficha(1, LID_LOCAL)
+            Me.Dispose()
         Else
             MsgBox("ERROR GUARDANDO EL TICKET A PARTIR DEL PRESUPUESTO")
         End If

@@ -74,7 +74,7 @@ Public Class FRM_REFERENCIAS_DETALLE
                 TXT_CODIGO.Text = STR_FORMATO(M_DataReader.Item("CODIGO").ToString.Trim, 6, 2)
                 TXT_DESCRIPCION.Text = STR_FORMATO(M_DataReader.Item("DESCRIPCION").ToString.Trim, 6, 2)
                 CMB_FAMILIA.Text = STR_FORMATO(M_DataReader.Item("FAMILIA").ToString.Trim, 6, 2)
-                CMB_IVA.SelectedValue = DBL_FILTRO(M_DataReader.Item("IVA").ToString.Trim)
+                CMB_IVA.SelectedValue = LNG_FILTRO(M_DataReader.Item("IVA").ToString.Trim)
                 CMB_MARCA.Text = STR_FILTRO(M_DataReader.Item("MARCA").ToString.Trim)
                 TXT_PRECIO_COMPRA.Text = STR_FORMATO(M_DataReader.Item("PVC").ToString.Trim, 3, 2)
                 TXT_PRECIO_VENTA.Text = STR_FORMATO(M_DataReader.Item("PVP").ToString.Trim, 3, 2)

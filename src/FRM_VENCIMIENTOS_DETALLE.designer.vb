@@ -182,7 +182,7 @@ Partial Class FRM_VENCIMIENTOS_DETALLE
         'Iva
         '
         Me.Iva.HeaderText = "Iva"
-        Me.Iva.Name = "Iva"
+        Me.Iva.Name = "iva"
         Me.Iva.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.Iva.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
         Me.Iva.Width = 60

@@ -142,7 +142,7 @@ Public Class FRM_VENCIMIENTOS_DETALLE
                 If SQL_REG("FECHA") IsNot System.DBNull.Value Then DTP_FECHA.Text = STR_FORMATO(SQL_REG("FECHA").ToString, 1, 2)
                 If SQL_REG("HORA") IsNot System.DBNull.Value Then DTP_HORA.Text = STR_FORMATO(SQL_REG("HORA").ToString, 5, 2)
                 If SQL_REG("FECHA_VTO") IsNot System.DBNull.Value Then DTP_FECHA_VTO.Text = STR_FORMATO(SQL_REG("FECHA_VTO").ToString, 1, 2)
-                CMB_PROVEEDOR.SelectedValue = DBL_FILTRO(SQL_REG("PROVEEDOR").ToString.Trim)
+                CMB_PROVEEDOR.SelectedValue = LNG_FILTRO(SQL_REG("PROVEEDOR").ToString.Trim)
                 ' Relies on Visual Basic converting the text to Boolean; text that is neither a
                 ' Boolean word nor a number throws and lands in the Catch below.
                 CHK_PAGADO.Checked = SQL_REG("PAGADO").ToString.Trim()
@@ -560,7 +560,7 @@ Public Class FRM_VENCIMIENTOS_DETALLE
         'AÑADIR VALOES POR DEFECTO
         '-----------------------------------------------------------------------------------------------------------------------------------------------------------
         GRID_LINEAS.Item("Precio", GRID_LINEAS.CurrentRow.Index).Value = "0,00 €"
-        GRID_LINEAS.Item("Iva", GRID_LINEAS.CurrentRow.Index).Value = STR_IVA
+        GRID_LINEAS.Item("iva", GRID_LINEAS.CurrentRow.Index).Value = STR_IVA
         GRID_LINEAS.Item("Importe", GRID_LINEAS.CurrentRow.Index).Value = "0,00 €"
     End Sub
 

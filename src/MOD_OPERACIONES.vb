@@ -59,7 +59,9 @@ Module MOD_OPERACIONES
                 Return CDate(STR_VALOR).ToShortDateString
             Case INT_FORMATOS.HORA
                 If Not IsDate(STR_VALOR) Then Return ""
-                Return CDate(STR_VALOR).ToString("HH:mm")
+                ' With seconds, as a time DateTimePicker takes it as its Text (Mono parses that text
+                ' with the long time pattern only); the diary's hour labels are written the same way.
+                Return CDate(STR_VALOR).ToString("HH:mm:ss")
             Case INT_FORMATOS.NUMERO
                 Return NUMERO(STR_VALOR).ToString("0.00")
             Case INT_FORMATOS.MONEDA

@@ -22,7 +22,7 @@ Public Class PruebasOperaciones
     <Fact>
     Public Sub STR_FORMATO_para_mostrar_y_comparar()
         Assert.Equal("07/03/2026", STR_FORMATO("07/03/2026 0:00:00", 1, 2))
-        Assert.Equal("09:05", STR_FORMATO("30/12/1899 9:05:00", 5, 2))
+        Assert.Equal("09:05:00", STR_FORMATO("30/12/1899 9:05:00", 5, 2))
         Assert.Equal(12.5, CDbl(STR_FORMATO("12,50 €", 2, 2)))
         Assert.Equal(0, CDbl(STR_FORMATO("", 2, 2)))
         Assert.Equal(10, DBL_FILTRO(STR_FORMATO("10", 4, 2)))

@@ -1,0 +1,95 @@
+Imports ERP_OPTICAS
+
+''' <summary>Tickets y facturas, presupuestos: líneas, totales con dos tipos de IVA y descuento, stock.</summary>
+Public Class PruebasVentas
+    Inherits Programa
+
+    Private ReadOnly LID_CLIENTE As Long
+    Private ReadOnly LID_GAFAS As Long
+    Private ReadOnly LID_LIQUIDO As Long
+
+    Public Sub New()
+        SQL_QUERY("INSERT INTO TBL_CLIENTES (CODIGO, NOMBRE, APELLIDOS, ELIMINADO) VALUES ('00001', 'ANA', 'SOL', 0)")
+        LID_CLIENTE = LNG_SCALAR("SELECT MAX(ID) FROM TBL_CLIENTES")
+        SQL_QUERY("INSERT INTO TBL_REFERENCIAS (CODIGO, DESCRIPCION, IVA, MARCA, PVP, STOCK, ELIMINADO) VALUES ('G1', 'GAFAS', 3, 'RAY', 121, 10, 0)")
+        LID_GAFAS = LNG_SCALAR("SELECT MAX(ID) FROM TBL_REFERENCIAS")
+        SQL_QUERY("INSERT INTO TBL_REFERENCIAS (CODIGO, DESCRIPCION, IVA, MARCA, PVP, STOCK, ELIMINADO) VALUES ('L1', 'LIQUIDO', 2, 'ACME', 10.4, 5, 0)")
+        LID_LIQUIDO = LNG_SCALAR("SELECT MAX(ID) FROM TBL_REFERENCIAS")
+    End Sub
+
+    ''' <summary>2 gafas a 121 € (IVA 21%) con un 10% de descuento y 1 líquido a 10,40 € (IVA 4%).</summary>
+    Private Sub Lineas(ByVal GRID As DataGridView)
+        GRID.Rows.Add(Nothing, LID_GAFAS.ToString, "G1", "GAFAS", "2", "121,00 €", "IVA 21%", "10", "1")
+        GRID.Rows.Add(Nothing, LID_LIQUIDO.ToString, "L1", "LIQUIDO", "1", "10,40 €", "IVA 4%", "0", "1")
+    End Sub
+
+    Private Shared Function Totales(ByVal TABLA As String, ByVal CAMPO As String, ByVal LID As Long) As String
+        Return String.Join(" ", {"SUMA", "DTO", "BASE_IMP", "IVA", "TOTAL"}.Select(Function(C) DBL_SCALAR("SELECT " & C & " FROM " & TABLA & " WHERE " & CAMPO & " = " & LID).ToString("0.00")))
+    End Function
+
+    <Fact>
+    Public Sub Ticket_con_dos_tipos_de_IVA_guarda_totales_baja_stock_y_da_factura()
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
+        Dim RELOJ = ContestarMensajes()
+        AlAbrir(Of FRM_FACTURAS_DETALLE)(Sub(D)
+                                             D.RD_TARJETA.Checked = True
+                                             Lineas(D.GRID_LINEAS)
+                                             Pulsar(D.CMD_GUARDAR)
+                                         End Sub)
+        F.FRM_FACTURAS_DETALLE.Ficha(2, LID_CLIENTE)
+        Assert.Equal("", String.Join("|", MENSAJES))
+        Dim LID As Long = LNG_SCALAR("SELECT ID FROM TBL_FACTURAS_CABECERAS WHERE TIPO = 2")
+        Assert.Equal("00000001", STR_SCALAR("SELECT NUMERO FROM TBL_FACTURAS_CABECERAS WHERE ID = " & LID))
+        Assert.Equal(LID_CLIENTE, LNG_SCALAR("SELECT CLIENTE FROM TBL_FACTURAS_CABECERAS WHERE ID = " & LID))
+        Assert.Equal(2L, LNG_SCALAR("SELECT FPAGO FROM TBL_FACTURAS_CABECERAS WHERE ID = " & LID))
+        Assert.Equal("252,40 24,20 190,00 38,20 228,20", Totales("TBL_FACTURAS_TOTALES", "ID_FACTURA", LID))
+        Assert.Equal(2L, LNG_SCALAR("SELECT COUNT(*) FROM TBL_FACTURAS_LINEAS WHERE ID_FACTURA = " & LID))
+        Assert.Equal(8L, LNG_SCALAR("SELECT STOCK FROM TBL_REFERENCIAS WHERE ID = " & LID_GAFAS))
+        Assert.Equal(4L, LNG_SCALAR("SELECT STOCK FROM TBL_REFERENCIAS WHERE ID = " & LID_LIQUIDO))
+
+        ' Factura a partir del ticket: número de la serie de facturas, mismos totales.
+        AlAbrir(Of FRM_FACTURAS_DETALLE)(Sub(D)
+                                             Pulsar(D.CMD_CREAR_FACTURA)
+                                             Pulsar(D.CMD_SALIR)
+                                         End Sub)
+        F.FRM_FACTURAS_DETALLE.Ficha(1, LID)
+        RELOJ.Stop()
+        Assert.Equal({"FACTURA CREADA CORRECTAMENTE A PARTIR DEL TICKET"}, MENSAJES)
+        Dim LID_FACTURA As Long = LNG_SCALAR("SELECT ID FROM TBL_FACTURAS_CABECERAS WHERE TIPO = 1")
+        Assert.Equal("00000001", STR_SCALAR("SELECT NUMERO FROM TBL_FACTURAS_CABECERAS WHERE ID = " & LID_FACTURA))
+        Assert.Equal("252,40 24,20 190,00 38,20 228,20", Totales("TBL_FACTURAS_TOTALES", "ID_FACTURA", LID_FACTURA))
+    End Sub
+
+    <Fact>
+    Public Sub Presupuesto_guarda_totales_y_da_un_ticket_que_se_abre()
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
+        Dim RELOJ = ContestarMensajes()
+        AlAbrir(Of FRM_PRESUPUESTOS_DETALLE)(Sub(D)
+                                                 D.CMB_CLIENTE.SelectedValue = LID_CLIENTE
+                                                 Lineas(D.GRID_LINEAS)
+                                                 Pulsar(D.CMD_GUARDAR)
+                                                 If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
+                                             End Sub)
+        F.FRM_PRESUPUESTOS_DETALLE.Ficha(2, 0)
+        Assert.Equal("", String.Join("|", MENSAJES))
+        Dim LID As Long = LNG_SCALAR("SELECT MAX(ID) FROM TBL_PRESUPUESTOS_CABECERAS")
+        Assert.Equal("252,40 24,20 190,00 38,20 228,20", Totales("TBL_PRESUPUESTOS_TOTALES", "ID_PRESUPUESTO", LID))
+
+        Dim NUMERO_TICKET As String = ""
+        AlAbrir(Of FRM_PRESUPUESTOS_DETALLE)(Sub(D)
+                                                 AlAbrir(Of FRM_FACTURAS_DETALLE)(Sub(T)
+                                                                                      NUMERO_TICKET = T.TXT_NUMERO.Text
+                                                                                      Pulsar(T.CMD_SALIR)
+                                                                                  End Sub)
+                                                 Pulsar(D.CMD_CREAR_TICKET)
+                                             End Sub)
+        F.FRM_PRESUPUESTOS_DETALLE.Ficha(1, LID)
+        RELOJ.Stop()
+        Assert.Equal("", String.Join("|", MENSAJES))
+        Assert.Equal("00000001", NUMERO_TICKET)
+        Dim LID_TICKET As Long = LNG_SCALAR("SELECT ID FROM TBL_FACTURAS_CABECERAS WHERE TIPO = 2")
+        Assert.Equal(LID_CLIENTE, LNG_SCALAR("SELECT CLIENTE FROM TBL_FACTURAS_CABECERAS WHERE ID = " & LID_TICKET))
+        Assert.Equal("252,40 24,20 190,00 38,20 228,20", Totales("TBL_FACTURAS_TOTALES", "ID_FACTURA", LID_TICKET))
+        Assert.Equal(2L, LNG_SCALAR("SELECT COUNT(*) FROM TBL_FACTURAS_LINEAS WHERE ID_FACTURA = " & LID_TICKET))
+    End Sub
+End Class
