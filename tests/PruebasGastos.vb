@@ -64,17 +64,63 @@ Public Class PruebasGastos
         SQL_QUERY("INSERT INTO TBL_CLIENTES (CODIGO, NOMBRE, ELIMINADO) VALUES ('00001', 'EVA', 0)")
         SQL_QUERY("INSERT INTO TBL_DEUDAS (FECHA_IMPAGO, ID_CLIENTE, CONCEPTO, IMPORTE, PAGADO, PENDIENTE, RECIBIDO, ENTREGADO, COMPLETADO, DEUDA, ELIMINADO) VALUES (DATE(), 2, 'GAFAS', 100, 0, 100, 0, 0, 0, 2, 0)")
         SQL_QUERY("INSERT INTO TBL_DEUDAS_LINEAS (ID_DEUDA, ID_REFERENCIA, COD_REFERENCIA, DESCRIPCION, CANTIDAD, PRECIO, IVA, DESCUENTO, EMPLEADO, ELIMINADO) VALUES (1, 0, 'X', 'GAFAS', 1, 100, 3, 0, 1, 0)")
-        Dim PENDIENTE As String = ""
+        Dim PENDIENTE As String = "", TICKET As String = "", COMPLETADO As Boolean
+        Dim RELOJ = ContestarMensajes()
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
         AlAbrir(Of FRM_IMPAGADOS_DETALLE)(Sub(D)
                                               Movimiento("COBRO GAFAS", "30", True)
                                               Pulsar(D.CMD_RECIBO)
                                               PENDIENTE = D.TXT_PENDIENTE.Text
                                               Pulsar(D.CMD_SALIR)
                                           End Sub)
-        Global.ERP_OPTICAS.My.MyProject.Forms.FRM_IMPAGADOS_DETALLE.Ficha(1, 1)
+        F.FRM_IMPAGADOS_DETALLE.Ficha(1, 1)
+        ' Pagada del todo, la deuda queda completada y, al volver a abrirla, da un ticket que se abre.
+        AlAbrir(Of FRM_IMPAGADOS_DETALLE)(Sub(D)
+                                              Movimiento("RESTO GAFAS", "70", True)
+                                              Pulsar(D.CMD_RECIBO)
+                                              COMPLETADO = D.CHK_COMPLETADO.Checked
+                                              Pulsar(D.CMD_SALIR)
+                                          End Sub)
+        F.FRM_IMPAGADOS_DETALLE.Ficha(1, 1)
+        AlAbrir(Of FRM_IMPAGADOS_DETALLE)(Sub(D)
+                                              AlAbrir(Of FRM_FACTURAS_DETALLE)(Sub(T)
+                                                                                   TICKET = T.TXT_NUMERO.Text & " " & T.TXT_TOTAL.Text
+                                                                                   Pulsar(T.CMD_SALIR)
+                                                                               End Sub)
+                                              Pulsar(D.CMD_NUEVO_TICKET)
+                                              If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
+                                          End Sub)
+        F.FRM_IMPAGADOS_DETALLE.Ficha(1, 1)
+        RELOJ.Stop()
+        Assert.Equal("", String.Join("|", MENSAJES))
         Assert.Equal("70,00 €", PENDIENTE)
+        Assert.True(COMPLETADO)
+        Assert.Equal("00000001 100,00 €", TICKET)
         Assert.Equal(1L, LNG_SCALAR("SELECT IMPAGO FROM TBL_GASTOS WHERE DESCRIPCION = 'COBRO GAFAS'"))
-        Assert.Equal(30.0, DBL_SCALAR("SELECT PAGADO FROM TBL_DEUDAS WHERE ID = 1"))
-        Assert.Equal(70.0, DBL_SCALAR("SELECT PENDIENTE FROM TBL_DEUDAS WHERE ID = 1"))
+        Assert.Equal(100.0, DBL_SCALAR("SELECT PAGADO FROM TBL_DEUDAS WHERE ID = 1"))
+        Assert.Equal(0.0, DBL_SCALAR("SELECT PENDIENTE FROM TBL_DEUDAS WHERE ID = 1"))
+    End Sub
+
+    <Fact>
+    Public Sub Total_de_caja_de_hoy_por_forma_de_pago()
+        SQL_QUERY("INSERT INTO TBL_FACTURAS_CABECERAS (NUMERO, FECHA, CLIENTE, TIPO, FPAGO, DEUDA, ELIMINADO) VALUES ('00000001', DATE(), 1, 2, 2, 0, 0)")
+        SQL_QUERY("INSERT INTO TBL_FACTURAS_TOTALES (ID_FACTURA, SUMA, DTO, BASE_IMP, IVA, TOTAL) VALUES (1, 252.4, 24.2, 190, 38.2, 228.2)")
+        SQL_QUERY("INSERT INTO TBL_FACTURAS_CABECERAS (NUMERO, FECHA, CLIENTE, TIPO, FPAGO, DEUDA, ELIMINADO) VALUES ('00000002', DATE() - 1, 1, 2, 1, 0, 0)")
+        SQL_QUERY("INSERT INTO TBL_FACTURAS_TOTALES (ID_FACTURA, SUMA, DTO, BASE_IMP, IVA, TOTAL) VALUES (2, 10, 0, 10, 0, 10)")
+        Dim G = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_GASTOS
+        G.Show()
+        Movimiento("VENTA MOSTRADOR", "80", True)
+        Pulsar(G.CMD_NUEVO)
+        Movimiento("LIMPIEZA", "30", False)
+        Pulsar(G.CMD_NUEVO)
+        G.Dispose()
+        SQL_QUERY("UPDATE TBL_GASTOS SET FPAGO = 1")
+        Dim C = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_TOTAL_CAJA
+        C.Show()
+        Pulsar(C.CMD_HOY)
+        Assert.Equal({"1", "228,20 €", "0", "2", "50,00 €", "278,20 €"}, {C.TXT_CI_VISAS.Text, C.TXT_TI_VISAS.Text, C.TXT_CI_METALICO.Text, C.TXT_CG_METALICO.Text, C.TXT_TG_METALICO.Text, C.TXT_TOTAL.Text})
+        Assert.Equal(3, C.GRID_CAJA.Rows.Cast(Of DataGridViewRow).Count(Function(R) Not R.IsNewRow))
+        Assert.Equal(278.2, Math.Round(DBL_SCALAR("SELECT TOTAL FROM TBL_FACTURAS_SUBTOTALES"), 2))
+        C.Dispose()
     End Sub
 End Class
