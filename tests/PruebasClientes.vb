@@ -38,4 +38,87 @@ Public Class PruebasClientes
         Assert.Contains("EL CAMPO NOMBRE DE CLIENTE NO PUEDE ESTAR VACÍO ... ", MENSAJES)
         Assert.Contains("EL CAMPO EMAIL ES INCORRECTO", MENSAJES)
     End Sub
+
+    Private Shared Function NuevoCliente() As Long
+        SQL_QUERY("INSERT INTO TBL_CLIENTES (CODIGO, NOMBRE, APELLIDOS, ELIMINADO) VALUES ('00001', 'ANA', 'SOL', 0)")
+        Return LNG_SCALAR("SELECT MAX(ID) FROM TBL_CLIENTES")
+    End Function
+
+    <Fact>
+    Public Sub Graduacion_y_lentillas_nuevas_se_listan_en_el_cliente_y_se_editan()
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
+        Dim LID = NuevoCliente()
+        Dim RELOJ = ContestarMensajes()
+        Dim OPTOMETRIAS = 0, LENTILLAS = 0
+        AlAbrir(Of FRM_CLIENTES_DETALLE)(Sub(D)
+                                             ' Sin empleado no se guarda; con él, sí.
+                                             AlAbrir(Of FRM_CLIENTES_OPTOMETRIA)(Sub(O)
+                                                                                     O.CMB_EMPLEADO.Text = ""
+                                                                                     Pulsar(O.CMD_GUARDAR)
+                                                                                     O.CMB_EMPLEADO.Text = "1"
+                                                                                     O.TXT_ESFVLI_OPTICA_UD.Text = "-1,25"
+                                                                                     Pulsar(O.CMD_GUARDAR)
+                                                                                 End Sub)
+                                             Pulsar(D.CMD_OPTOMETRIA)
+                                             Pulsar(D.CMD_SALIR)
+                                         End Sub)
+        F.FRM_CLIENTES_DETALLE.Ficha(1, LID)
+        AlAbrir(Of FRM_CLIENTES_DETALLE)(Sub(D)
+                                             AlAbrir(Of FRM_CLIENTES_lentillas)(Sub(L)
+                                                                                    L.CMB_EMPLEADO.Text = "2"
+                                                                                    L.TXT_DIAMETRO_UD.Text = "14,2"
+                                                                                    Pulsar(L.CMD_GUARDAR)
+                                                                                End Sub)
+                                             Dim PAGINA = CType(D.CMD_LENTILLAS.Parent, TabPage)
+                                             CType(PAGINA.Parent, System.Windows.Forms.TabControl).SelectedTab = PAGINA
+                                             Pulsar(D.CMD_LENTILLAS)
+                                             Pulsar(D.CMD_SALIR)
+                                         End Sub)
+        F.FRM_CLIENTES_DETALLE.Ficha(1, LID)
+        ' La ficha del cliente lista las dos.
+        AlAbrir(Of FRM_CLIENTES_DETALLE)(Sub(D)
+                                             OPTOMETRIAS = D.GRID_OPTOMETRIA.Rows.Count
+                                             LENTILLAS = D.GRID_LENTILLAS.Rows.Count
+                                             Pulsar(D.CMD_SALIR)
+                                         End Sub)
+        F.FRM_CLIENTES_DETALLE.Ficha(1, LID)
+        Dim LID_OPTOMETRIA As Long = LNG_SCALAR("SELECT ID FROM TBL_CLIENTES_OPTOMETRIA WHERE ID_CLIENTE = " & LID)
+        AlAbrir(Of FRM_CLIENTES_OPTOMETRIA)(Sub(O)
+                                                O.TXT_ESFVLI_OPTICA_UD.Text = "-1,50"
+                                                Pulsar(O.CMD_GUARDAR)
+                                            End Sub)
+        F.FRM_CLIENTES_OPTOMETRIA.Ficha(1, LID, LID_OPTOMETRIA)
+        RELOJ.Stop()
+        Assert.Equal({"DEBE ESPECIFICAR UN EMPLEADO"}, MENSAJES)
+        Assert.Equal("-1,50", STR_SCALAR("SELECT ESFVLI_UD FROM TBL_CLIENTES_OPTOMETRIA WHERE ID = " & LID_OPTOMETRIA))
+        Assert.Equal("14,2", STR_SCALAR("SELECT DIAMETRO_UD FROM TBL_CLIENTES_LENTILLAS WHERE ID_CLIENTE = " & LID))
+        Assert.Equal(2L, LNG_SCALAR("SELECT EMPLEADO FROM TBL_CLIENTES_LENTILLAS WHERE ID_CLIENTE = " & LID))
+        Assert.Equal({1, 1}, {OPTOMETRIAS, LENTILLAS})
+    End Sub
+
+    <Fact>
+    Public Sub Cita_de_revision_va_al_primer_hueco_del_dietario()
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
+        Dim LID = NuevoCliente()
+        Dim DIA = DateAdd(DateInterval.Month, 3, Today)
+        SQL_QUERY("INSERT INTO TBL_DIETARIO (FECHA, HORA, TIEMPO, DESCRIPCION, EMPLEADO) VALUES (" & SQL_FORMATO(DIA.ToShortDateString, 1) & ", #09:00:00#, 15, 'OCUPADO', 1)")
+        Dim RELOJ = ContestarMensajes()
+        AlAbrir(Of FRM_CLIENTES_DETALLE)(Sub(D)
+                                             Pulsar(D.CMD_CITA)
+                                             D.CBO_TIEMPO.Text = "3 meses"
+                                             Pulsar(D.CMD_CITA)
+                                             Pulsar(D.CMD_SALIR)
+                                         End Sub)
+        F.FRM_CLIENTES_DETALLE.Ficha(1, LID)
+        RELOJ.Stop()
+        Assert.Equal({"DEBE ESCOGER EL TIEMPO DE LA VISITA EN EL DESPLEGABLE", "CITA AGENDADA CORRECTAMENTE PARA EL " & DIA.ToShortDateString & " A LAS: 09:15:00"}, MENSAJES)
+
+        ' El dietario de ese día la muestra en la columna del empleado 1, a las 09:15.
+        Dim G = F.FRM_DIETARIO
+        G.Show()
+        G.MC_CALENDARIO.SetDate(DIA)
+        Dim FILA = G.GRID_DIETARIO.Rows.Cast(Of DataGridViewRow).First(Function(R) CStr(R.Cells(0).Value) = "09:15:00")
+        Assert.Equal("REVISION DE ANA SOL", CStr(FILA.Cells(1).Value))
+        G.Dispose()
+    End Sub
 End Class
