@@ -33,12 +33,25 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Sub Open()
-            If ARCHIVO = "" OrElse Not IO.File.Exists(ARCHIVO) Then
+            If ARCHIVO = "" OrElse Not IO.File.Exists(RUTA_REAL(ARCHIVO)) Then
                 Throw New OleDbException("No se encuentra el archivo '" & ARCHIVO & "'.", Nothing)
             End If
-            SQLITE = New SqliteConnection("Data Source=" & ARCHIVO & ";Version=3;Default Timeout=30")
+            SQLITE = New SqliteConnection("Data Source=" & RUTA_REAL(ARCHIVO) & ";Version=3;Default Timeout=30")
             SQLITE.Open()
         End Sub
+
+        ''' <summary>The path as it is on disk: Jet, on Windows, finds a file whatever the case of its path.</summary>
+        Private Shared Function RUTA_REAL(ByVal RUTA As String) As String
+            Dim REAL As String = If(RUTA.StartsWith("/"), "/", "")
+            For Each PARTE As String In RUTA.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
+                Dim SIGUIENTE As String = IO.Path.Combine(If(REAL = "", ".", REAL), PARTE)
+                If IO.Directory.Exists(If(REAL = "", ".", REAL)) Then
+                    SIGUIENTE = If(IO.Directory.GetFileSystemEntries(If(REAL = "", ".", REAL)).FirstOrDefault(Function(E) String.Equals(IO.Path.GetFileName(E), PARTE, StringComparison.OrdinalIgnoreCase)), SIGUIENTE)
+                End If
+                REAL = SIGUIENTE
+            Next
+            Return REAL
+        End Function
 
         Public Sub Close()
             If SQLITE IsNot Nothing Then SQLITE.Close()

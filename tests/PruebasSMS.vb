@@ -53,6 +53,7 @@ Public Class PruebasSMS
             Application.DoEvents()
         Loop
         Assert.True(F.MN_CONFIGURACIONES.Enabled)
+        F.Dispose()
         Assert.Equal(4L, PASARELA.CREDITOS("OPTICA"))
         Assert.Equal({"611222333" & vbTab & "FELICIDADES"}, IO.File.ReadAllLines(PASARELA.ENVIADOS).Select(Function(L) String.Join(vbTab, L.Split(vbTab).Skip(3))))
         Assert.Equal(-1L, LNG_SCALAR("SELECT ENVIADO FROM TBL_SMS_CUMPLEAÑOS WHERE ID_CLIENTE = (SELECT ID FROM TBL_CLIENTES WHERE NOMBRE = 'LUIS')"))

@@ -18,6 +18,17 @@ Namespace My
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.ERP_OPTICAS.FRM_MAIN
+            AddHandler Global.System.Windows.Forms.Application.Idle, AddressOf REACTIVAR_FORMULARIOS
+        End Sub
+
+        'Los formularios cierran sus diálogos con Dispose; en Mono eso deja deshabilitados los
+        'formularios que ShowDialog deshabilitó. Sin ningún diálogo abierto, vuelven a habilitarse.
+        Private Sub REACTIVAR_FORMULARIOS(ByVal sender As Object, ByVal e As Global.System.EventArgs)
+            Dim FORMULARIOS = Global.System.Windows.Forms.Application.OpenForms.Cast(Of Global.System.Windows.Forms.Form)().ToList()
+            If FORMULARIOS.Any(Function(F) F.Modal AndAlso F.Visible) Then Exit Sub
+            For Each F In FORMULARIOS.Where(Function(X) Not X.Enabled)
+                F.Enabled = True
+            Next
         End Sub
     End Class
 End Namespace
