@@ -26,4 +26,26 @@ Public Class PruebasInformes
     Private Shared Sub FRM_REPORTS_FICHA(ByVal INFORME As String, ByVal CRITERIO As String)
         Global.ERP_OPTICAS.My.MyProject.Forms.FRM_REPORTS.FICHA(INFORME, CRITERIO, False, False, 1, "", False)
     End Sub
+
+    <Fact>
+    Public Sub Etiquetas_de_las_referencias_elegidas_y_sus_copias()
+        SQL_QUERY("INSERT INTO TBL_REFERENCIAS (CODIGO, DESCRIPCION, IVA, MARCA, PVP, STOCK, ELIMINADO) VALUES ('G1', 'GAFAS', 3, 'RAY', 121, 10, 0)")
+        SQL_QUERY("INSERT INTO TBL_REFERENCIAS (CODIGO, DESCRIPCION, IVA, MARCA, PVP, STOCK, ELIMINADO) VALUES ('L1', 'LIQUIDO', 2, 'ACME', 10.4, 5, 0)")
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
+        Dim RELOJ = ContestarMensajes(DialogResult.Yes)
+        Dim E = F.FRM_REFERENCIAS_IMPRIMIR
+        E.Show()
+        Pulsar(E.CMD_AÑADIR)
+        E.CBO_REFERENCIA.SelectedValue = LNG_SCALAR("SELECT ID FROM TBL_REFERENCIAS WHERE CODIGO = 'G1'")
+        Assert.Equal("121,00 €", E.TXT_PRECIO.Text)
+        E.TXT_CANTIDAD.Text = "3"
+        Pulsar(E.CMD_AÑADIR)
+        Assert.Equal(3, E.GRID_REFERENCIAS.Rows.Cast(Of DataGridViewRow).Count(Function(R) Not R.IsNewRow))
+        Pulsar(E.CMD_IMPRIMIR)
+        RELOJ.Stop()
+        Assert.Equal({"DEBE SELECCIONAR UNA REFERENCIA PARA AÑADIR"}, MENSAJES)
+        Assert.Same(F.FRM_MAIN, F.FRM_REPORTS.MdiParent)
+        Assert.Equal(3, Filas("CS_REPORTS_ETIQUETAS_REF1"))
+        F.FRM_REPORTS.Dispose()
+    End Sub
 End Class
