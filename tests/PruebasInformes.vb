@@ -48,4 +48,26 @@ Public Class PruebasInformes
         Assert.Equal(3, Filas("CS_REPORTS_ETIQUETAS_REF1"))
         F.FRM_REPORTS.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub Imprimir_un_ticket_muestra_solo_ese_ticket()
+        SQL_QUERY("INSERT INTO TBL_REFERENCIAS (CODIGO, DESCRIPCION, IVA, MARCA, PVP, STOCK, ELIMINADO) VALUES ('G1', 'GAFAS', 3, 'RAY', 121, 10, 0)")
+        For I As Integer = 1 To 2
+            SQL_QUERY("INSERT INTO TBL_FACTURAS_CABECERAS (NUMERO, FECHA, HORA, CLIENTE, TIPO, FPAGO, DEUDA, ELIMINADO) VALUES ('0000000" & I & "', DATE(), #10:30:00#, 1, 2, 1, 0, 0)")
+            SQL_QUERY("INSERT INTO TBL_FACTURAS_TOTALES (ID_FACTURA, SUMA, DTO, BASE_IMP, IVA, TOTAL) VALUES (" & I & ", 121, 0, 100, 21, 121)")
+            SQL_QUERY("INSERT INTO TBL_FACTURAS_LINEAS (ID_FACTURA, ID_REFERENCIA, COD_REFERENCIA, DESCRIPCION, CANTIDAD, PRECIO, IVA, DESCUENTO, EMPLEADO, ELIMINADO) VALUES (" & I & ", 1, 'G1', 'GAFAS', 1, 121, 3, 0, 1, 0)")
+        Next
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
+        Dim RELOJ = ContestarMensajes()
+        AlAbrir(Of FRM_FACTURAS_DETALLE)(Sub(D)
+                                             Pulsar(D.CMD_IMPRIMIR)
+                                             If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
+                                         End Sub)
+        F.FRM_FACTURAS_DETALLE.Ficha(1, 2)
+        RELOJ.Stop()
+        Assert.Equal("", String.Join("|", MENSAJES))
+        Assert.Equal(1, Filas("CS_REPORT_FACTURAS_RESUMEN"))
+        Assert.Equal(2L, CType(F.FRM_REPORTS.CRVISOR.Controls.OfType(Of System.Windows.Forms.TabControl).Single.TabPages.Cast(Of TabPage).Single(Function(P) P.Text = "CS_REPORT_FACTURAS_RESUMEN").Controls.OfType(Of DataGridView).Single.DataSource, DataView)(0)("ID"))
+        F.FRM_REPORTS.Dispose()
+    End Sub
 End Class
