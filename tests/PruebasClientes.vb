@@ -121,4 +121,24 @@ Public Class PruebasClientes
         Assert.Equal("REVISION DE ANA SOL", CStr(FILA.Cells(1).Value))
         G.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub Lista_busca_al_escribir_y_el_cliente_borrado_sale_de_ella()
+        For Each NOMBRE In {"ANA", "LUIS", "LUISA"}
+            SQL_QUERY("INSERT INTO TBL_CLIENTES (CODIGO, NOMBRE, ELIMINADO) VALUES ('0000', '" & NOMBRE & "', 0)")
+        Next
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
+        Dim L = F.FRM_CLIENTES
+        L.Show()
+        L.TXT_BUSCAR.Text = "LUIS"
+        Assert.Equal(2, L.GRID_CLIENTES.Rows.Cast(Of DataGridViewRow).Count(Function(R) Not R.IsNewRow))
+        Dim RELOJ = ContestarMensajes(DialogResult.Yes)
+        AlAbrir(Of FRM_CLIENTES_DETALLE)(Sub(D) Pulsar(D.CMD_ELIMINAR))
+        F.FRM_CLIENTES_DETALLE.Ficha(1, LNG_SCALAR("SELECT ID FROM TBL_CLIENTES WHERE NOMBRE = 'LUISA'"))
+        RELOJ.Stop()
+        L.TXT_BUSCAR.Text = "LUI"
+        Assert.Equal({"LUIS"}, L.GRID_CLIENTES.Rows.Cast(Of DataGridViewRow).Where(Function(R) Not R.IsNewRow).Select(Function(R) CStr(R.Cells("NOMBRE").Value).Trim))
+        Assert.DoesNotContain("LUISA", F.FRM_PRINCIPAL.GRID_CLIENTES.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells("NOMBRE").Value).Trim))
+        L.Dispose()
+    End Sub
 End Class
