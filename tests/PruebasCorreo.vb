@@ -42,5 +42,16 @@ Public Class PruebasCorreo
         Assert.EndsWith("NO IMPRIME LAS ETIQUETAS", CORREO)
         Assert.Contains("NOMBRE: OPTICA PRUEBA", CORREO)
         Assert.Contains("MOVIL: 600123456", CORREO)
+
+        ' La petición de crédito SMS de FRM_SMS sale por el mismo camino.
+        MENSAJES.Clear()
+        RELOJ = ContestarMensajes(DialogResult.Yes)
+        Dim S = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_SMS
+        S.Show()
+        Pulsar(S.CMD_SOLICITAR)
+        RELOJ.Stop()
+        S.Dispose()
+        Assert.Equal("SU SOLICITUD HA SIDO TRAMITADA. GRACIAS", MENSAJES.Last)
+        Assert.Contains("X-Envelope-To: CREDITOS@PROVEEDOR-SMS.EXAMPLE", IO.Directory.GetFiles(SMTP.CARPETA).Select(Function(A) IO.File.ReadAllText(A)).Single(Function(T) T.Contains("CREDITOS SMS")))
     End Sub
 End Class

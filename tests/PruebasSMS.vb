@@ -79,4 +79,22 @@ Public Class PruebasSMS
         Assert.Equal(5L, PASARELA.CREDITOS("OPTICA"))
     End Sub
 
+
+    <Fact>
+    Public Sub Configuracion_guarda_la_cuenta_con_la_que_se_consulta_el_credito()
+        SQL_QUERY("UPDATE TBL_AUX_SMS SET USUARIO = '', CONTRASEÑA = '', CUMPLEAÑOS = 0")
+        Assert.Equal(0L, CONSULTAR_CREDITO())
+        AlAbrir(Of FRM_SMS_CONFIGURACION)(Sub(D)
+                                              D.TXT_USUARIO.Text = "OPTICA"
+                                              D.TXT_PASSWORD.Text = "CLAVE"
+                                              D.TXT_REMITENTE.Text = "OPTICASOL"
+                                              D.TXT_MENSAJE.Text = "FELIZ DIA"
+                                              D.CHK_ENVIAR.Checked = True
+                                              Pulsar(D.CMD_GUARDAR)
+                                              If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
+                                          End Sub)
+        Global.ERP_OPTICAS.My.MyProject.Forms.FRM_SMS_CONFIGURACION.ShowDialog()
+        Assert.Equal("OPTICASOL FELIZ DIA -1", STR_SCALAR("SELECT REMITENTE || ' ' || MENSAJE || ' ' || CUMPLEAÑOS FROM TBL_AUX_SMS"))
+        Assert.Equal(5L, CONSULTAR_CREDITO())
+    End Sub
 End Class
