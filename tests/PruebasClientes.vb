@@ -141,4 +141,22 @@ Public Class PruebasClientes
         Assert.DoesNotContain("LUISA", F.FRM_PRINCIPAL.GRID_CLIENTES.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells("NOMBRE").Value).Trim))
         L.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub Dietario_guarda_lo_escrito_en_una_celda_y_lo_borra_con_suprimir()
+        Dim G = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_DIETARIO
+        G.Show()
+        G.MC_CALENDARIO.SetDate(Today.AddDays(1))
+        Dim FILA = G.GRID_DIETARIO.Rows.Cast(Of DataGridViewRow).First(Function(R) CStr(R.Cells(0).Value) = "09:30:00").Index
+        G.GRID_DIETARIO.CurrentCell = G.GRID_DIETARIO(2, FILA)
+        G.GRID_DIETARIO(2, FILA).Value = "GRADUAR A EVA"
+        G.GRID_DIETARIO.CurrentCell = G.GRID_DIETARIO(1, FILA + 3)
+        Dim CRITERIO = " FROM TBL_DIETARIO WHERE FECHA = " & SQL_FORMATO(Today.AddDays(1).ToShortDateString, 1) & " AND HORA = #09:30:00# AND EMPLEADO = 2"
+        Assert.Equal("GRADUAR A EVA", STR_SCALAR("SELECT DESCRIPCION" & CRITERIO))
+        Assert.Equal(Drawing.Color.Yellow, G.GRID_DIETARIO(2, FILA).Style.BackColor)
+        G.GRID_DIETARIO.CurrentCell = G.GRID_DIETARIO(2, FILA)
+        GetType(DataGridView).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G.GRID_DIETARIO, {New KeyEventArgs(Keys.Delete)})
+        Assert.Equal(0L, LNG_SCALAR("SELECT COUNT(*)" & CRITERIO))
+        G.Dispose()
+    End Sub
 End Class
