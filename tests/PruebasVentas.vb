@@ -92,4 +92,43 @@ Public Class PruebasVentas
         Assert.Equal("252,40 24,20 190,00 38,20 228,20", Totales("TBL_FACTURAS_TOTALES", "ID_FACTURA", LID_TICKET))
         Assert.Equal(2L, LNG_SCALAR("SELECT COUNT(*) FROM TBL_FACTURAS_LINEAS WHERE ID_FACTURA = " & LID_TICKET))
     End Sub
+
+    <Fact>
+    Public Sub Lista_por_tipo_y_busqueda_y_solo_el_ultimo_ticket_se_borra()
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
+        SQL_QUERY("INSERT INTO TBL_CLIENTES (CODIGO, NOMBRE, ELIMINADO) VALUES ('00002', 'LUIS', 0)")
+        For Each FILA In {"'00000001', 2, " & LID_CLIENTE, "'00000002', 2, " & LNG_SCALAR("SELECT MAX(ID) FROM TBL_CLIENTES"), "'00000001', 1, " & LID_CLIENTE}
+            SQL_QUERY("INSERT INTO TBL_FACTURAS_CABECERAS (NUMERO, TIPO, CLIENTE, FECHA, HORA, FPAGO, DEUDA, ELIMINADO) VALUES (" & FILA & ", DATE(), #10:00:00#, 1, 0, 0)")
+            Dim LID As Long = LNG_SCALAR("SELECT MAX(ID) FROM TBL_FACTURAS_CABECERAS")
+            SQL_QUERY("INSERT INTO TBL_FACTURAS_TOTALES (ID_FACTURA, SUMA, DTO, BASE_IMP, IVA, TOTAL) VALUES (" & LID & ", 242, 0, 200, 42, 242)")
+            SQL_QUERY("INSERT INTO TBL_FACTURAS_LINEAS (ID_FACTURA, ID_REFERENCIA, COD_REFERENCIA, DESCRIPCION, CANTIDAD, PRECIO, IVA, DESCUENTO, EMPLEADO, ELIMINADO) VALUES (" & LID & ", " & LID_GAFAS & ", 'G1', 'GAFAS', 2, 121, 3, 0, 1, 0)")
+        Next
+        Dim L = F.FRM_FACTURAS
+        L.Show()
+        Dim Codigos = Function() L.GRID_FACTURAS.Rows.Cast(Of DataGridViewRow).Where(Function(R) Not R.IsNewRow).Select(Function(R) CStr(R.Cells("CODIGO").Value)).OrderBy(Function(C) C).ToList
+        Assert.Equal({"T00000001", "T00000002"}, Codigos())
+        L.TXT_BUSCAR.Text = "LUIS"
+        Assert.Equal({"T00000002"}, Codigos())
+        L.TXT_BUSCAR.Text = ""
+        L.RD_FACTURA.Checked = True
+        Assert.Equal({"F00000001"}, Codigos())
+        L.Dispose()
+
+        ' El primer ticket no es el último: se ofrece un ticket en negativo, que devuelve el stock.
+        Dim RELOJ = ContestarMensajes(DialogResult.Yes)
+        AlAbrir(Of FRM_FACTURAS_DETALLE)(Sub(D)
+                                             Pulsar(D.CMD_ELIMINAR)
+                                             Pulsar(D.CMD_SALIR)
+                                         End Sub)
+        F.FRM_FACTURAS_DETALLE.Ficha(1, 1)
+        Assert.Equal(-242.0, DBL_SCALAR("SELECT TOTAL FROM TBL_FACTURAS_TOTALES WHERE ID_FACTURA = (SELECT ID FROM TBL_FACTURAS_CABECERAS WHERE NUMERO = '00000003')"))
+        Assert.Equal(12L, LNG_SCALAR("SELECT STOCK FROM TBL_REFERENCIAS WHERE ID = " & LID_GAFAS))
+        ' El último sí se borra, y su stock vuelve.
+        AlAbrir(Of FRM_FACTURAS_DETALLE)(Sub(D) Pulsar(D.CMD_ELIMINAR))
+        F.FRM_FACTURAS_DETALLE.Ficha(1, LNG_SCALAR("SELECT ID FROM TBL_FACTURAS_CABECERAS WHERE NUMERO = '00000003'"))
+        RELOJ.Stop()
+        Assert.Equal({"SOLO SE PUEDE ELIMINAR LA ULTIMA FACTURA/TICKET. ¿DESEA CREAR UNA FACTURA/TICKET EN NEGATIVO?", "SE VA A ELIMINAR LA FACTURA. ¿ESTA SEGURO?"}, MENSAJES)
+        Assert.Equal(1L, LNG_SCALAR("SELECT ELIMINADO FROM TBL_FACTURAS_CABECERAS WHERE NUMERO = '00000003'"))
+        Assert.Equal(10L, LNG_SCALAR("SELECT STOCK FROM TBL_REFERENCIAS WHERE ID = " & LID_GAFAS))
+    End Sub
 End Class
