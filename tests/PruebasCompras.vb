@@ -85,6 +85,20 @@ Public Class PruebasCompras
         Assert.Equal(LID_PROVEEDOR, LNG_SCALAR("SELECT ID_PROVEEDOR FROM TBL_PEDIDOS_CABECERAS"))
         Assert.Equal(10L, LNG_SCALAR("SELECT CANTIDAD FROM TBL_PEDIDOS_LINEAS WHERE CODIGO = 'L1'"))
         Assert.Equal(9L, LNG_SCALAR("SELECT STOCK FROM TBL_REFERENCIAS WHERE ID = " & LID_REFERENCIA))
+
+        ' Un proveedor nuevo creado desde el pedido aparece en su lista.
+        Dim PROVEEDORES As New List(Of String)
+        AlAbrir(Of FRM_PEDIDOS_DETALLE)(Sub(D)
+                                            AlAbrir(Of FRM_PROVEEDORES_DETALLE)(Sub(P)
+                                                                                    P.TXT_RAZON_SOCIAL.Text = "MONTURAS SUR"
+                                                                                    Pulsar(P.CMD_GUARDAR)
+                                                                                End Sub)
+                                            Pulsar(D.CMD_PROVEEDOR)
+                                            PROVEEDORES.AddRange(D.CMB_PROVEEDOR.Items.Cast(Of DataRowView).Select(Function(R) CStr(R("RAZON_SOCIAL"))))
+                                            Pulsar(D.CMD_SALIR)
+                                        End Sub)
+        F.FRM_PEDIDOS_DETALLE.Ficha(2, 0)
+        Assert.Equal({"LENTES DEL NORTE", "MONTURAS SUR"}, PROVEEDORES)
     End Sub
 
     <Fact>
