@@ -88,4 +88,24 @@ Public Class PruebasPrograma
         Assert.Equal(1, CType(PAGINA.Controls.OfType(Of DataGridView).Single.DataSource, DataView).Count)
         F.FRM_REPORTS.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub Datos_de_la_empresa_se_comprueban_y_se_guardan()
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
+        Dim RELOJ = ContestarMensajes()
+        AlAbrir(Of FRM_EMPRESA)(Sub(D)
+                                    D.TXT_DOMICILIO.Text = "C/ MAYOR 1"
+                                    D.TXT_MOVIL.Text = "600123456"
+                                    D.TXT_EMAIL.Text = "optica@correo"
+                                    Pulsar(D.CMD_GUARDAR)
+                                    D.TXT_EMAIL.Text = "sol@correo.example"
+                                    Pulsar(D.CMD_GUARDAR)
+                                    If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
+                                End Sub)
+        F.FRM_EMPRESA.ShowDialog()
+        RELOJ.Stop()
+        F.FRM_MAIN.Dispose()
+        Assert.Equal({"EL CAMPO EMAIL ES INCORRECTO"}, MENSAJES)
+        Assert.Equal("C/ MAYOR 1|600123456|SOL@CORREO.EXAMPLE|1", STR_SCALAR("SELECT DIRECCION || '|' || REPLACE(MOVIL, '-', '') || '|' || UPPER(EMAIL) || '|' || ID_POBLACION FROM TBL_DATOS_CONTROL WHERE ACTIVO = -1"))
+    End Sub
 End Class
