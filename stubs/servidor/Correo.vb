@@ -16,21 +16,7 @@ Public Class Correo
 
     Public Sub Iniciar(ByVal PUERTO As Integer)
         IO.Directory.CreateDirectory(CARPETA)
-        ESCUCHA = New TcpListener(IPAddress.Loopback, PUERTO)
-        ESCUCHA.Start()
-        Dim HILO As New Threading.Thread(Sub()
-                                             While True
-                                                 Dim CLIENTE As TcpClient
-                                                 Try
-                                                     CLIENTE = ESCUCHA.AcceptTcpClient()
-                                                 Catch
-                                                     Exit While
-                                                 End Try
-                                                 Dim SESION As New Threading.Thread(Sub() Atender(CLIENTE)) With {.IsBackground = True}
-                                                 SESION.Start()
-                                             End While
-                                         End Sub) With {.IsBackground = True}
-        HILO.Start()
+        ESCUCHA = Escuchar(PUERTO, AddressOf Atender)
     End Sub
 
     Public Sub Parar()

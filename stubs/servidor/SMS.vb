@@ -14,20 +14,7 @@ Public Class SMS
     Private ESCUCHA As TcpListener
 
     Public Sub Iniciar(ByVal PUERTO As Integer)
-        ESCUCHA = New TcpListener(IPAddress.Loopback, PUERTO)
-        ESCUCHA.Start()
-        Dim HILO As New Threading.Thread(Sub()
-                                             While True
-                                                 Dim CLIENTE As TcpClient
-                                                 Try
-                                                     CLIENTE = ESCUCHA.AcceptTcpClient()
-                                                 Catch
-                                                     Exit While
-                                                 End Try
-                                                 Atender(CLIENTE)
-                                             End While
-                                         End Sub) With {.IsBackground = True}
-        HILO.Start()
+        ESCUCHA = Escuchar(PUERTO, AddressOf Atender)
     End Sub
 
     Public Sub Parar()
