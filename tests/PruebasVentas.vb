@@ -131,4 +131,19 @@ Public Class PruebasVentas
         Assert.Equal(1L, LNG_SCALAR("SELECT ELIMINADO FROM TBL_FACTURAS_CABECERAS WHERE NUMERO = '00000003'"))
         Assert.Equal(10L, LNG_SCALAR("SELECT STOCK FROM TBL_REFERENCIAS WHERE ID = " & LID_GAFAS))
     End Sub
+
+    <Fact>
+    Public Sub Ticket_al_cliente_de_paso()
+        Dim RELOJ = ContestarMensajes()
+        AlAbrir(Of FRM_FACTURAS_DETALLE)(Sub(D)
+                                             Pulsar(D.CMD_CLIENTE_DEPASO)
+                                             Lineas(D.GRID_LINEAS)
+                                             Pulsar(D.CMD_GUARDAR)
+                                             If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
+                                         End Sub)
+        Global.ERP_OPTICAS.My.MyProject.Forms.FRM_FACTURAS_DETALLE.Ficha(2, LID_CLIENTE)
+        RELOJ.Stop()
+        Assert.Equal("", String.Join("|", MENSAJES))
+        Assert.Equal(1L, LNG_SCALAR("SELECT CLIENTE FROM TBL_FACTURAS_CABECERAS"))
+    End Sub
 End Class
