@@ -70,4 +70,37 @@ Public Class PruebasInformes
         Assert.Equal(2L, CType(F.FRM_REPORTS.CRVISOR.Controls.OfType(Of System.Windows.Forms.TabControl).Single.TabPages.Cast(Of TabPage).Single(Function(P) P.Text = "CS_REPORT_FACTURAS_RESUMEN").Controls.OfType(Of DataGridView).Single.DataSource, DataView)(0)("ID"))
         F.FRM_REPORTS.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub Presupuesto_graduacion_y_caja_imprimen_solo_lo_suyo()
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
+        For I As Integer = 1 To 2
+            SQL_QUERY("INSERT INTO TBL_PRESUPUESTOS_CABECERAS (NUMERO, FECHA, HORA, FECHA_VTO, CLIENTE, ELIMINADO) VALUES ('0000000" & I & "', DATE(), #10:00:00#, DATE(), 1, 0)")
+            SQL_QUERY("INSERT INTO TBL_PRESUPUESTOS_TOTALES (ID_PRESUPUESTO, SUMA, DTO, BASE_IMP, IVA, TOTAL) VALUES (" & I & ", 121, 0, 100, 21, 121)")
+            SQL_QUERY("INSERT INTO TBL_PRESUPUESTOS_LINEAS (ID_PRESUPUESTO, ID_REFERENCIA, COD_REFERENCIA, DESCRIPCION, CANTIDAD, PRECIO, IVA, DESCUENTO, EMPLEADO, ELIMINADO) VALUES (" & I & ", 0, '', 'GAFAS', 1, 121, 3, 0, 1, 0)")
+            SQL_QUERY("INSERT INTO TBL_CLIENTES_OPTOMETRIA (ID_CLIENTE, EMPLEADO, FECHA, NOTAS, ELIMINADO) VALUES (1, 1, DATE(), 'PRUEBA " & I & "', 0)")
+        Next
+        Dim RELOJ = ContestarMensajes()
+        AlAbrir(Of FRM_PRESUPUESTOS_DETALLE)(Sub(D)
+                                                 Pulsar(D.CMD_IMPRIMIR)
+                                                 If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
+                                             End Sub)
+        F.FRM_PRESUPUESTOS_DETALLE.Ficha(1, 2)
+        Assert.Equal(1, Filas("CS_REPORT_PRESUPUESTOS_RESUMEN"))
+        AlAbrir(Of FRM_CLIENTES_OPTOMETRIA)(Sub(D)
+                                                Pulsar(D.CMD_IMPRIMIR)
+                                                If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
+                                            End Sub)
+        F.FRM_CLIENTES_OPTOMETRIA.Ficha(1, 1, 2)
+        Assert.Equal(1, Filas("CS_REPORT_OPTOMETRIAS"))
+        Dim C = F.FRM_TOTAL_CAJA
+        C.Show()
+        Pulsar(C.CMD_HOY)
+        Pulsar(C.CMD_IMPRIMIR)
+        C.Dispose()
+        RELOJ.Stop()
+        Assert.Equal("", String.Join("|", MENSAJES))
+        Assert.Equal(1, Filas("TBL_FACTURAS_SUBTOTALES"))
+        F.FRM_REPORTS.Dispose()
+    End Sub
 End Class
