@@ -128,5 +128,15 @@ Public Class PruebasCompras
         Assert.Equal("", String.Join("|", MENSAJES))
         Assert.Equal(-1L, LNG_SCALAR("SELECT PAGADO FROM TBL_VENCIMIENTOS_CABECERAS WHERE ID = " & LID))
         Assert.Equal(2L, LNG_SCALAR("SELECT COUNT(*) FROM TBL_VENCIMIENTOS_LINEAS WHERE ELIMINADO = 0 AND ID_VENCIMIENTO = " & LID))
+
+        ' Su impresión muestra solo ese vencimiento.
+        AlAbrir(Of FRM_VENCIMIENTOS_DETALLE)(Sub(D)
+                                                 Pulsar(D.CMD_IMPRIMIR)
+                                                 If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
+                                             End Sub)
+        F.FRM_VENCIMIENTOS_DETALLE.Ficha(1, LID)
+        Dim VISOR = F.FRM_REPORTS.CRVISOR.Controls.OfType(Of System.Windows.Forms.TabControl).Single
+        Assert.Equal(1, CType(VISOR.TabPages.Cast(Of TabPage).Single(Function(P) P.Text = "CS_REPORT_VENCIMIENTOS_RESUMEN").Controls.OfType(Of DataGridView).Single.DataSource, DataView).Count)
+        F.FRM_REPORTS.Dispose()
     End Sub
 End Class
