@@ -33,10 +33,11 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Sub Open()
-            If ARCHIVO = "" OrElse Not IO.File.Exists(RUTA_REAL(ARCHIVO)) Then
+            Dim RUTA As String = RUTA_REAL(ARCHIVO)
+            If ARCHIVO = "" OrElse Not IO.File.Exists(RUTA) Then
                 Throw New OleDbException("No se encuentra el archivo '" & ARCHIVO & "'.", Nothing)
             End If
-            SQLITE = New SqliteConnection("Data Source=" & RUTA_REAL(ARCHIVO) & ";Version=3;Default Timeout=30")
+            SQLITE = New SqliteConnection("Data Source=" & RUTA & ";Version=3;Default Timeout=30")
             SQLITE.Open()
         End Sub
 
@@ -44,9 +45,10 @@ Namespace Global.System.Data.OleDb
         Private Shared Function RUTA_REAL(ByVal RUTA As String) As String
             Dim REAL As String = If(RUTA.StartsWith("/"), "/", "")
             For Each PARTE As String In RUTA.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
-                Dim SIGUIENTE As String = IO.Path.Combine(If(REAL = "", ".", REAL), PARTE)
-                If IO.Directory.Exists(If(REAL = "", ".", REAL)) Then
-                    SIGUIENTE = If(IO.Directory.GetFileSystemEntries(If(REAL = "", ".", REAL)).FirstOrDefault(Function(E) String.Equals(IO.Path.GetFileName(E), PARTE, StringComparison.OrdinalIgnoreCase)), SIGUIENTE)
+                Dim CARPETA As String = If(REAL = "", ".", REAL)
+                Dim SIGUIENTE As String = IO.Path.Combine(CARPETA, PARTE)
+                If IO.Directory.Exists(CARPETA) Then
+                    SIGUIENTE = If(IO.Directory.GetFileSystemEntries(CARPETA).FirstOrDefault(Function(E) String.Equals(IO.Path.GetFileName(E), PARTE, StringComparison.OrdinalIgnoreCase)), SIGUIENTE)
                 End If
                 REAL = SIGUIENTE
             Next

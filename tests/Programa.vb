@@ -48,6 +48,13 @@ Public MustInherit Class Programa
         Return RELOJ
     End Function
 
+    ''' <summary>Las filas que el visor de FRM_REPORTS muestra de TABLA, con la fórmula aplicada.</summary>
+    Protected Shared Function Vista(ByVal TABLA As String) As DataView
+        Dim VISOR = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_REPORTS.CRVISOR
+        Dim PAGINA = VISOR.Controls.OfType(Of System.Windows.Forms.TabControl).Single.TabPages.Cast(Of TabPage).Single(Function(P) P.Text = TABLA)
+        Return CType(PAGINA.Controls.OfType(Of DataGridView).Single.DataSource, DataView)
+    End Function
+
     Protected Shared Sub Pulsar(ByVal BOTON As Object)
         If TypeOf BOTON Is ToolStripItem Then CType(BOTON, ToolStripItem).PerformClick() Else CType(BOTON, Button).PerformClick()
     End Sub

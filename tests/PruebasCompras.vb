@@ -135,8 +135,7 @@ Public Class PruebasCompras
                                                  If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
                                              End Sub)
         F.FRM_VENCIMIENTOS_DETALLE.Ficha(1, LID)
-        Dim VISOR = F.FRM_REPORTS.CRVISOR.Controls.OfType(Of System.Windows.Forms.TabControl).Single
-        Assert.Equal(1, CType(VISOR.TabPages.Cast(Of TabPage).Single(Function(P) P.Text = "CS_REPORT_VENCIMIENTOS_RESUMEN").Controls.OfType(Of DataGridView).Single.DataSource, DataView).Count)
+        Assert.Equal(1, Vista("CS_REPORT_VENCIMIENTOS_RESUMEN").Count)
         F.FRM_REPORTS.Dispose()
     End Sub
 End Class

@@ -4,12 +4,6 @@ Imports ERP_OPTICAS
 Public Class PruebasInformes
     Inherits Programa
 
-    Private Shared Function Filas(ByVal TABLA As String) As Integer
-        Dim VISOR = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_REPORTS.CRVISOR
-        Dim PAGINA = VISOR.Controls.OfType(Of System.Windows.Forms.TabControl).Single.TabPages.Cast(Of TabPage).Single(Function(P) P.Text = TABLA)
-        Return CType(PAGINA.Controls.OfType(Of DataGridView).Single.DataSource, DataView).Count
-    End Function
-
     <Fact>
     Public Sub Listado_de_tickets_muestra_solo_los_del_periodo()
         For Each FILA In {"'00000001', #03/01/2026#, 2", "'00000002', #03/20/2026#, 2", "'00000003', #05/01/2026#, 2", "'00000001', #03/10/2026#, 1"}
@@ -19,7 +13,7 @@ Public Class PruebasInformes
         FRM_REPORTS_FICHA("LISTADO FACTURAS.RPT", "{CS_REPORT_FACTURAS.LETRA} = 'T' AND {CS_REPORT_FACTURAS.FECHA} in DateTime (2026, 03, 01, 00, 00, 00) to DateTime (2026, 03, 31, 23, 59, 59)")
         RELOJ.Stop()
         Assert.Equal("", String.Join("|", MENSAJES))
-        Assert.Equal(2, Filas("CS_REPORT_FACTURAS"))
+        Assert.Equal(2, Vista("CS_REPORT_FACTURAS").Count)
         Global.ERP_OPTICAS.My.MyProject.Forms.FRM_REPORTS.Dispose()
     End Sub
 
@@ -45,7 +39,7 @@ Public Class PruebasInformes
         RELOJ.Stop()
         Assert.Equal({"DEBE SELECCIONAR UNA REFERENCIA PARA AÑADIR"}, MENSAJES)
         Assert.Same(F.FRM_MAIN, F.FRM_REPORTS.MdiParent)
-        Assert.Equal(3, Filas("CS_REPORTS_ETIQUETAS_REF1"))
+        Assert.Equal(3, Vista("CS_REPORTS_ETIQUETAS_REF1").Count)
         F.FRM_REPORTS.Dispose()
     End Sub
 
@@ -66,8 +60,8 @@ Public Class PruebasInformes
         F.FRM_FACTURAS_DETALLE.Ficha(1, 2)
         RELOJ.Stop()
         Assert.Equal("", String.Join("|", MENSAJES))
-        Assert.Equal(1, Filas("CS_REPORT_FACTURAS_RESUMEN"))
-        Assert.Equal(2L, CType(F.FRM_REPORTS.CRVISOR.Controls.OfType(Of System.Windows.Forms.TabControl).Single.TabPages.Cast(Of TabPage).Single(Function(P) P.Text = "CS_REPORT_FACTURAS_RESUMEN").Controls.OfType(Of DataGridView).Single.DataSource, DataView)(0)("ID"))
+        Assert.Equal(1, Vista("CS_REPORT_FACTURAS_RESUMEN").Count)
+        Assert.Equal(2L, Vista("CS_REPORT_FACTURAS_RESUMEN")(0)("ID"))
         F.FRM_REPORTS.Dispose()
     End Sub
 
@@ -86,13 +80,13 @@ Public Class PruebasInformes
                                                  If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
                                              End Sub)
         F.FRM_PRESUPUESTOS_DETALLE.Ficha(1, 2)
-        Assert.Equal(1, Filas("CS_REPORT_PRESUPUESTOS_RESUMEN"))
+        Assert.Equal(1, Vista("CS_REPORT_PRESUPUESTOS_RESUMEN").Count)
         AlAbrir(Of FRM_CLIENTES_OPTOMETRIA)(Sub(D)
                                                 Pulsar(D.CMD_IMPRIMIR)
                                                 If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
                                             End Sub)
         F.FRM_CLIENTES_OPTOMETRIA.Ficha(1, 1, 2)
-        Assert.Equal(1, Filas("CS_REPORT_OPTOMETRIAS"))
+        Assert.Equal(1, Vista("CS_REPORT_OPTOMETRIAS").Count)
         Dim C = F.FRM_TOTAL_CAJA
         C.Show()
         Pulsar(C.CMD_HOY)
@@ -100,7 +94,7 @@ Public Class PruebasInformes
         C.Dispose()
         RELOJ.Stop()
         Assert.Equal("", String.Join("|", MENSAJES))
-        Assert.Equal(1, Filas("TBL_FACTURAS_SUBTOTALES"))
+        Assert.Equal(1, Vista("TBL_FACTURAS_SUBTOTALES").Count)
         F.FRM_REPORTS.Dispose()
     End Sub
 End Class

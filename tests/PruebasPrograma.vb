@@ -83,9 +83,7 @@ Public Class PruebasPrograma
         RELOJ.Stop()
         ENTRADAS.Stop()
         Assert.Equal({"ERROR AL TRATAR LA FECHA PARA LA VALIDACIÓN."}, MENSAJES)
-        Dim VISOR = F.FRM_REPORTS.CRVISOR
-        Dim PAGINA = VISOR.Controls.OfType(Of System.Windows.Forms.TabControl).Single.TabPages.Cast(Of TabPage).Single(Function(P) P.Text = "CS_REPORT_FACTURAS")
-        Assert.Equal(1, CType(PAGINA.Controls.OfType(Of DataGridView).Single.DataSource, DataView).Count)
+        Assert.Equal(1, Vista("CS_REPORT_FACTURAS").Count)
         F.FRM_REPORTS.Dispose()
     End Sub
 
