@@ -803,8 +803,8 @@ Public Class FRM_IMPAGADOS_DETALLE
             LNG_PARCIAL_DTO = CLng(GRID_LINEAS.Rows(INT_I).Cells(4).Value) * CDbl(GRID_LINEAS.Rows(INT_I).Cells(5).Value)
             DBL_SUMA += LNG_PARCIAL_DTO
 
-            'CALCULAR TOTAL DESCUENTO
-            DBL_PARCIAL_DTO = CLng(GRID_LINEAS.Rows(INT_I).Cells(4).Value) * DBL_FILTRO(CStr(GRID_LINEAS.Rows(INT_I).Cells(7).Value))
+            'IMPORTE DE LA LINEA CON SU DESCUENTO
+            DBL_PARCIAL_DTO = LNG_PARCIAL_DTO * (1 - DBL_FILTRO(CStr(GRID_LINEAS.Rows(INT_I).Cells(7).Value)) / 100)
             LNG_SUMA_DTOS += DBL_PARCIAL_DTO
 
             'CALCULAMOS LA BASE IMPONIBLE

@@ -82,11 +82,11 @@ Public Class FRM_SMS
                 Case "ALTO"
                     ' The bands are the average plus or minus 5. With an average of 12, ALTO is
                     ' over 17, MEDIO is 7 to 17 inclusive and BAJO is under 7.
-                    SQL_FORM += " AND CUENTA > " & (DBL_MEDIA_COMPRAS + 5)
+                    SQL_FORM += " AND CUENTA > " & SQL_FORMATO((DBL_MEDIA_COMPRAS + 5).ToString, 2)
                 Case "MEDIO"
-                    SQL_FORM += " AND CUENTA BETWEEN  " & (DBL_MEDIA_COMPRAS - 5) & " AND " & (DBL_MEDIA_COMPRAS + 5)
+                    SQL_FORM += " AND CUENTA BETWEEN  " & SQL_FORMATO((DBL_MEDIA_COMPRAS - 5).ToString, 2) & " AND " & SQL_FORMATO((DBL_MEDIA_COMPRAS + 5).ToString, 2)
                 Case "BAJO"
-                    SQL_FORM += " AND CUENTA < " & (DBL_MEDIA_COMPRAS - 5)
+                    SQL_FORM += " AND CUENTA < " & SQL_FORMATO((DBL_MEDIA_COMPRAS - 5).ToString, 2)
             End Select
         End If
 

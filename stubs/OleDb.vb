@@ -222,6 +222,7 @@ Namespace Global.System.Data.OleDb
                 P = Regex.Replace(P, "\bTRUNCATE\s+TABLE\b", "DELETE FROM", RegexOptions.IgnoreCase)
                 P = Regex.Replace(P, "\bDATE\(\s*\)", "JET_DATE()", RegexOptions.IgnoreCase)
                 P = Regex.Replace(P, "\bNOW\b(\s*\(\s*\))?", "JET_NOW()", RegexOptions.IgnoreCase)
+                P = Regex.Replace(P, "\bRIGHT\s*\(", "JET_RIGHT(", RegexOptions.IgnoreCase)
                 P = Regex.Replace(P, "\bDBO\.", "", RegexOptions.IgnoreCase)
                 P = P.Replace("&", "||")
                 P = Regex.Replace(P, "\)\s*\+\s*TRIM\(", ") || TRIM(", RegexOptions.IgnoreCase)
@@ -300,7 +301,7 @@ Namespace Global.System.Data.OleDb
             End Function
         End Class
 
-        <SqliteFunction(Name:="RIGHT", Arguments:=2, FuncType:=FunctionType.Scalar)>
+        <SqliteFunction(Name:="JET_RIGHT", Arguments:=2, FuncType:=FunctionType.Scalar)>
         Public Class JetRight
             Inherits SqliteFunction
             Public Overrides Function Invoke(ByVal A() As Object) As Object
