@@ -102,6 +102,7 @@ Partial Class FRM_PRINCIPAL
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.Ivory
         Me.ClientSize = New System.Drawing.Size(934, 662)
+        Me.ControlBox = False
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Controls.Add(Me.LBL_CREDITO_SMS)
         Me.Controls.Add(Me.TXT_CREDITO_SMS)

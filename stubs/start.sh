@@ -4,12 +4,13 @@
 # CLAVE with 100 credits) reached through http_proxy, with sent messages in
 # stubs/servidor/sms_enviados.txt, and the mail stand-in on 127.0.0.1:587 (stubs/correo.sh),
 # reached as smtp.gmail.com through stubs/hosts in a private mount namespace (needs root), with
-# received mail in stubs/servidor/correo_recibido/.
+# received mail in stubs/servidor/correo_recibido/. The toolbars' font comes from stubs/fuentes.conf.
 set -e
 cd "$(dirname "$0")/.."
 dotnet build src/ERPOPTICAS.vbproj -v q
 dotnet build stubs/servidor/SERVIDOR.vbproj -v q
 bash stubs/impresora.sh
+mkdir -p ~/.config/fontconfig/conf.d && cp stubs/fuentes.conf ~/.config/fontconfig/conf.d/99-erp-opticas.conf
 CERTIFICADO=$(bash stubs/correo.sh)
 if [ -z "${DISPLAY:-}" ]; then Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & export DISPLAY=:99; sleep 1; fi
 (cd stubs/servidor && mono bin/Debug/net48/SERVIDOR.exe 8089 OPTICA:CLAVE:100 \
