@@ -8,8 +8,17 @@ Imports ERP_OPTICAS
 Public MustInherit Class Programa
 
     Protected Shared ReadOnly MENSAJES As New List(Of String)
+    Private Shared UNIDO As Boolean
 
     Protected Sub New()
+        ' Los manejadores que el inicio del programa (My.Application) añade a Windows Forms.
+        If Not UNIDO Then
+            UNIDO = True
+            Dim APP As New Global.ERP_OPTICAS.My.MyApplication
+            Dim M = Function(NOMBRE As String) GetType(Global.ERP_OPTICAS.My.MyApplication).GetMethod(NOMBRE, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            AddHandler Application.Idle, CType([Delegate].CreateDelegate(GetType(EventHandler), APP, M("REACTIVAR_FORMULARIOS")), EventHandler)
+            AddHandler Application.ThreadException, CType([Delegate].CreateDelegate(GetType(Threading.ThreadExceptionEventHandler), APP, M("ERROR_EN_PANTALLA")), Threading.ThreadExceptionEventHandler)
+        End If
         Dim CARPETA As String = IO.Path.Combine(IO.Path.GetTempPath(), "ERP_TEST_" & Guid.NewGuid.ToString("N"))
         IO.Directory.CreateDirectory(CARPETA)
         STR_DBASE = IO.Path.Combine(CARPETA, "BD.MDB")
@@ -54,6 +63,12 @@ Public MustInherit Class Programa
         Dim PAGINA = VISOR.Controls.OfType(Of System.Windows.Forms.TabControl).Single.TabPages.Cast(Of TabPage).Single(Function(P) P.Text = TABLA)
         Return CType(PAGINA.Controls.OfType(Of DataGridView).Single.DataSource, DataView)
     End Function
+
+    ''' <summary>Doble clic en la fila FILA de GRID.</summary>
+    Protected Shared Sub DobleClic(ByVal GRID As DataGridView, ByVal FILA As Integer)
+        GRID.CurrentCell = GRID.Rows(FILA).Cells.Cast(Of DataGridViewCell).First(Function(C) C.Visible)
+        GetType(DataGridView).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(GRID, {EventArgs.Empty})
+    End Sub
 
     Protected Shared Sub Pulsar(ByVal BOTON As Object)
         If TypeOf BOTON Is ToolStripItem Then CType(BOTON, ToolStripItem).PerformClick() Else CType(BOTON, Button).PerformClick()

@@ -49,7 +49,7 @@ Public Class PruebasClientes
         Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
         Dim LID = NuevoCliente()
         Dim RELOJ = ContestarMensajes()
-        Dim OPTOMETRIAS = 0, LENTILLAS = 0
+        Dim OPTOMETRIAS = 0, LENTILLAS = 0, RESPONDE = False
         AlAbrir(Of FRM_CLIENTES_DETALLE)(Sub(D)
                                              ' Sin empleado no se guarda; con él, sí.
                                              AlAbrir(Of FRM_CLIENTES_OPTOMETRIA)(Sub(O)
@@ -60,7 +60,11 @@ Public Class PruebasClientes
                                                                                      Pulsar(O.CMD_GUARDAR)
                                                                                  End Sub)
                                              Pulsar(D.CMD_OPTOMETRIA)
-                                             Pulsar(D.CMD_SALIR)
+                                             ' Cerrada la graduación, la ficha vuelve a responder.
+                                             AlAbrir(Of FRM_CLIENTES_DETALLE)(Sub(D2)
+                                                                                  RESPONDE = D2.Enabled
+                                                                                  Pulsar(D2.CMD_SALIR)
+                                                                              End Sub)
                                          End Sub)
         F.FRM_CLIENTES_DETALLE.Ficha(1, LID)
         AlAbrir(Of FRM_CLIENTES_DETALLE)(Sub(D)
@@ -94,6 +98,7 @@ Public Class PruebasClientes
         Assert.Equal("14,2", STR_SCALAR("SELECT DIAMETRO_UD FROM TBL_CLIENTES_LENTILLAS WHERE ID_CLIENTE = " & LID))
         Assert.Equal(2L, LNG_SCALAR("SELECT EMPLEADO FROM TBL_CLIENTES_LENTILLAS WHERE ID_CLIENTE = " & LID))
         Assert.Equal({1, 1}, {OPTOMETRIAS, LENTILLAS})
+        Assert.True(RESPONDE)
     End Sub
 
     <Fact>

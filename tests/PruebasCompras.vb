@@ -70,21 +70,40 @@ Public Class PruebasCompras
     Public Sub Pedido_a_proveedor_guarda_lineas_y_lo_entregado_sube_el_stock()
         Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
         Dim LID_PROVEEDOR = NuevoProveedor("LENTES DEL NORTE")
+        Dim LID_OPTICAS = NuevoProveedor("OPTICAS DEL SUR")
         SQL_QUERY("INSERT INTO TBL_REFERENCIAS (CODIGO, DESCRIPCION, IVA, MARCA, PVP, STOCK, ELIMINADO) VALUES ('L1', 'LIQUIDO', 2, 'ACME', 10.4, 5, 0)")
         Dim LID_REFERENCIA As Long = LNG_SCALAR("SELECT MAX(ID) FROM TBL_REFERENCIAS")
         Dim RELOJ = ContestarMensajes()
+        Dim L = F.FRM_PEDIDOS
+        L.Show()
+        For Each LID In {LID_PROVEEDOR, LID_OPTICAS}
+            AlAbrir(Of FRM_PEDIDOS_DETALLE)(Sub(D)
+                                                D.CMB_PROVEEDOR.SelectedValue = LID
+                                                D.GRID_LINEAS.Rows.Add(Nothing, LID_REFERENCIA.ToString, "L1", "LIQUIDO", "10", "4")
+                                                Pulsar(D.CMD_GUARDAR)
+                                                If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
+                                            End Sub)
+            Pulsar(L.CMD_NUEVO)
+        Next
+        Dim Codigos = Function() L.GRID_PEDIDOS.Rows.Cast(Of DataGridViewRow).Where(Function(R) Not R.IsNewRow).Select(Function(R) CStr(R.Cells("CODIGO").Value)).OrderBy(Function(C) C).ToList
+        Assert.Equal({"00000001", "00000002"}, Codigos())
+        L.TXT_BUSCAR.Text = "SUR"
+        Assert.Equal({"00000002"}, Codigos())
+        Assert.Equal(13L, LNG_SCALAR("SELECT STOCK FROM TBL_REFERENCIAS WHERE ID = " & LID_REFERENCIA))
+        ' Reabierto desde la lista, con todo entregado: el stock sube lo que faltaba.
         AlAbrir(Of FRM_PEDIDOS_DETALLE)(Sub(D)
-                                            D.CMB_PROVEEDOR.SelectedValue = LID_PROVEEDOR
-                                            D.GRID_LINEAS.Rows.Add(Nothing, LID_REFERENCIA.ToString, "L1", "LIQUIDO", "10", "4")
+                                            D.GRID_LINEAS.Rows(0).Cells(5).Value = "10"
+                                            D.CHK_ENTREGADO.Checked = True
                                             Pulsar(D.CMD_GUARDAR)
                                             If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
                                         End Sub)
-        F.FRM_PEDIDOS_DETALLE.Ficha(2, 0)
+        DobleClic(L.GRID_PEDIDOS, 0)
+        L.Dispose()
         RELOJ.Stop()
         Assert.Equal("", String.Join("|", MENSAJES))
-        Assert.Equal(LID_PROVEEDOR, LNG_SCALAR("SELECT ID_PROVEEDOR FROM TBL_PEDIDOS_CABECERAS"))
-        Assert.Equal(10L, LNG_SCALAR("SELECT CANTIDAD FROM TBL_PEDIDOS_LINEAS WHERE CODIGO = 'L1'"))
-        Assert.Equal(9L, LNG_SCALAR("SELECT STOCK FROM TBL_REFERENCIAS WHERE ID = " & LID_REFERENCIA))
+        Assert.Equal(-1L, LNG_SCALAR("SELECT ENTREGADO FROM TBL_PEDIDOS_CABECERAS WHERE ID_PROVEEDOR = " & LID_OPTICAS))
+        Assert.Equal(10L, LNG_SCALAR("SELECT CANTIDAD FROM TBL_PEDIDOS_LINEAS WHERE CODIGO = 'L1' AND ID_PEDIDO = 1"))
+        Assert.Equal(19L, LNG_SCALAR("SELECT STOCK FROM TBL_REFERENCIAS WHERE ID = " & LID_REFERENCIA))
 
         ' Un proveedor nuevo creado desde el pedido aparece en su lista.
         Dim PROVEEDORES As New List(Of String)
@@ -98,7 +117,7 @@ Public Class PruebasCompras
                                             Pulsar(D.CMD_SALIR)
                                         End Sub)
         F.FRM_PEDIDOS_DETALLE.Ficha(2, 0)
-        Assert.Equal({"LENTES DEL NORTE", "MONTURAS SUR"}, PROVEEDORES)
+        Assert.Equal({"LENTES DEL NORTE", "MONTURAS SUR", "OPTICAS DEL SUR"}, PROVEEDORES)
     End Sub
 
     <Fact>

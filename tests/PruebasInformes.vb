@@ -17,6 +17,15 @@ Public Class PruebasInformes
         Global.ERP_OPTICAS.My.MyProject.Forms.FRM_REPORTS.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub Listado_por_empleado_muestra_cada_linea_al_importe_del_ticket()
+        SQL_QUERY("INSERT INTO TBL_FACTURAS_CABECERAS (NUMERO, FECHA, TIPO, CLIENTE, FPAGO, DEUDA, ELIMINADO) VALUES ('00000001', #03/10/2026#, 2, 1, 1, 0, 0)")
+        SQL_QUERY("INSERT INTO TBL_FACTURAS_LINEAS (ID_FACTURA, ID_REFERENCIA, COD_REFERENCIA, DESCRIPCION, CANTIDAD, PRECIO, IVA, DESCUENTO, EMPLEADO, ELIMINADO) VALUES (1, 0, 'G1', 'GAFAS', 2, 121, 3, 10, 1, 0)")
+        FRM_REPORTS_FICHA("CONTROL EMPLEADOS.rpt", "{CS_REPORT_CONTROL_EMPLEADOS.EMPLEADO} = 1 AND {CS_REPORT_CONTROL_EMPLEADOS.FECHA} in DateTime (2026, 03, 01, 00, 00, 00) to DateTime (2026, 03, 31, 23, 59, 59)")
+        Assert.Equal(217.8, CDbl(Vista("CS_REPORT_CONTROL_EMPLEADOS").Cast(Of DataRowView).Single()("TOTAL")))
+        Global.ERP_OPTICAS.My.MyProject.Forms.FRM_REPORTS.Dispose()
+    End Sub
+
     Private Shared Sub FRM_REPORTS_FICHA(ByVal INFORME As String, ByVal CRITERIO As String)
         Global.ERP_OPTICAS.My.MyProject.Forms.FRM_REPORTS.FICHA(INFORME, CRITERIO, False, False, 1, "", False)
     End Sub
@@ -81,6 +90,14 @@ Public Class PruebasInformes
                                              End Sub)
         F.FRM_PRESUPUESTOS_DETALLE.Ficha(1, 2)
         Assert.Equal(1, Vista("CS_REPORT_PRESUPUESTOS_RESUMEN").Count)
+        ' Uno nuevo se guarda (y la ficha se cierra) antes de imprimirse: el visor lo muestra.
+        AlAbrir(Of FRM_PRESUPUESTOS_DETALLE)(Sub(D)
+                                                 D.GRID_LINEAS.Rows.Add(Nothing, "0", "", "GAFAS", "1", "121,00 €", "IVA 21%", "0", "1")
+                                                 Pulsar(D.CMD_IMPRIMIR)
+                                                 If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
+                                             End Sub)
+        F.FRM_PRESUPUESTOS_DETALLE.Ficha(2, 0)
+        Assert.Equal(3L, Vista("CS_REPORT_PRESUPUESTOS_RESUMEN")(0)("ID"))
         AlAbrir(Of FRM_CLIENTES_OPTOMETRIA)(Sub(D)
                                                 Pulsar(D.CMD_IMPRIMIR)
                                                 If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)

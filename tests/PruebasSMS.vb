@@ -43,6 +43,27 @@ Public Class PruebasSMS
     End Sub
 
     <Fact>
+    Public Sub Frecuencia_con_media_no_entera_filtra_sin_error()
+        SQL_QUERY("INSERT INTO TBL_CLIENTES (CODIGO, NOMBRE, MOVIL, ENVIAR, ELIMINADO) VALUES ('00003', 'EVA', '622333444', -1, 0)")
+        For Each LID In {2, 3, 3, 4, 4}
+            SQL_QUERY("INSERT INTO TBL_FACTURAS_CABECERAS (NUMERO, FECHA, TIPO, CLIENTE, FPAGO, DEUDA, ELIMINADO) VALUES ('00000001', DATE(), 2, " & LID & ", 1, 0, 0)")
+        Next
+        Dim F = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_SMS
+        Dim RELOJ = ContestarMensajes()
+        F.Show()
+        Dim FILAS As New List(Of Integer)
+        For Each NIVEL In {"ALTO", "MEDIO", "BAJO"}
+            F.CBO_FRECUENCIA.Text = NIVEL
+            Pulsar(F.CMD_BUSCAR)
+            FILAS.Add(F.GRID_CLIENTES.Rows.Count)
+        Next
+        RELOJ.Stop()
+        F.Dispose()
+        Assert.Equal("", String.Join("|", MENSAJES))
+        Assert.Equal({0, 3, 0}, FILAS)
+    End Sub
+
+    <Fact>
     Public Sub Al_iniciar_se_felicita_a_quien_cumple_anos_hoy()
         SQL_QUERY("UPDATE TBL_AUX_SMS SET CUMPLEAÑOS = -1")
         Dim F = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_MAIN
