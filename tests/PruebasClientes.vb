@@ -63,7 +63,7 @@ Public Class PruebasClientes
                                              ' Cerrada la graduación, la ficha vuelve a responder.
                                              AlAbrir(Of FRM_CLIENTES_DETALLE)(Sub(D2)
                                                                                   RESPONDE = D2.Enabled
-                                                                                  Pulsar(D2.CMD_SALIR)
+                                                                                  D2.Dispose()
                                                                               End Sub)
                                          End Sub)
         F.FRM_CLIENTES_DETALLE.Ficha(1, LID)
