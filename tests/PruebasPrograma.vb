@@ -30,10 +30,15 @@ Public Class PruebasPrograma
             IO.File.WriteAllText(ARCHIVO, "")
             IO.File.SetLastWriteTime(ARCHIVO, Now.AddDays(-CInt(P(1))))
         Next
-        ' Application.Exit deja su aviso de salida en la cola del hilo que la llama: otro hilo.
+        ' La resolución que FRM_MAIN.Load guarda al arrancar.
+        SaveSetting("ERP_OPTICAS", "DISPLAY", "RESOLUCIONH", Screen.PrimaryScreen.Bounds.Height.ToString())
+        SaveSetting("ERP_OPTICAS", "DISPLAY", "RESOLUCIONV", Screen.PrimaryScreen.Bounds.Width.ToString())
+        ' Application.Exit cierra los formularios desde otro hilo; su aviso de salida llega a la
+        ' cola de este hilo y DoEvents lo retira antes del siguiente diálogo.
         Dim HILO As New Threading.Thread(Sub() SALIR_APLICACION(True))
         HILO.Start()
         HILO.Join()
+        Application.DoEvents()
         Dim QUEDAN = IO.Directory.GetFiles(RUTA_BACKUP).Select(Function(A) IO.Path.GetFileName(A)).ToList
         Dim COPIA = "BD" & Now.ToString("yyyyMMdd_HHmm") & ".mdb"
         Assert.Equal({"BD_RECIENTE.mdb", COPIA, "NOTAS.txt"}.OrderBy(Function(A) A), QUEDAN.OrderBy(Function(A) A))
