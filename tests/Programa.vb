@@ -70,6 +70,11 @@ Public MustInherit Class Programa
         GetType(DataGridView).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(GRID, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Suma, descuento, base, IVA y total guardados para LID, en ese orden.</summary>
+    Protected Shared Function Totales(ByVal TABLA As String, ByVal CAMPO As String, ByVal LID As Long) As String
+        Return String.Join(" ", {"SUMA", "DTO", "BASE_IMP", "IVA", "TOTAL"}.Select(Function(C) DBL_SCALAR("SELECT " & C & " FROM " & TABLA & " WHERE " & CAMPO & " = " & LID).ToString("0.00")))
+    End Function
+
     Protected Shared Sub Pulsar(ByVal BOTON As Object)
         If TypeOf BOTON Is ToolStripItem Then CType(BOTON, ToolStripItem).PerformClick() Else CType(BOTON, Button).PerformClick()
     End Sub

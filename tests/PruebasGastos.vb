@@ -98,7 +98,7 @@ Public Class PruebasGastos
         Assert.True(COMPLETADO)
         Assert.Equal("00000001 100,00 €", TICKET)
         ' 50 € al 21% y 62,50 € al 4% con un 20% de descuento.
-        Assert.Equal("112,50 12,50 89,40 10,60 100,00", String.Join(" ", {"SUMA", "DTO", "BASE_IMP", "IVA", "TOTAL"}.Select(Function(C) DBL_SCALAR("SELECT " & C & " FROM TBL_FACTURAS_TOTALES WHERE ID_FACTURA = 1").ToString("0.00"))))
+        Assert.Equal("112,50 12,50 89,40 10,60 100,00", Totales("TBL_FACTURAS_TOTALES", "ID_FACTURA", 1))
         Assert.Equal(1L, LNG_SCALAR("SELECT IMPAGO FROM TBL_GASTOS WHERE DESCRIPCION = 'COBRO GAFAS'"))
         Assert.Equal(100.0, DBL_SCALAR("SELECT PAGADO FROM TBL_DEUDAS WHERE ID = 1"))
         Assert.Equal(0.0, DBL_SCALAR("SELECT PENDIENTE FROM TBL_DEUDAS WHERE ID = 1"))

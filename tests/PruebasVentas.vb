@@ -23,10 +23,6 @@ Public Class PruebasVentas
         GRID.Rows.Add(Nothing, LID_LIQUIDO.ToString, "L1", "LIQUIDO", "1", "10,40 €", "IVA 4%", "0", "1")
     End Sub
 
-    Private Shared Function Totales(ByVal TABLA As String, ByVal CAMPO As String, ByVal LID As Long) As String
-        Return String.Join(" ", {"SUMA", "DTO", "BASE_IMP", "IVA", "TOTAL"}.Select(Function(C) DBL_SCALAR("SELECT " & C & " FROM " & TABLA & " WHERE " & CAMPO & " = " & LID).ToString("0.00")))
-    End Function
-
     <Fact>
     Public Sub Ticket_con_dos_tipos_de_IVA_guarda_totales_baja_stock_y_da_factura()
         Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
