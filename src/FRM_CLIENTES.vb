@@ -48,6 +48,7 @@ Public Class FRM_CLIENTES
             Me.TXT_BUSCAR.Focus()
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
 
         End Try
     End Sub
