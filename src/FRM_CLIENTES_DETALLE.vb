@@ -258,7 +258,7 @@ Public Class FRM_CLIENTES_DETALLE
 
     Private Sub TXT_DNI_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXT_DNI.KeyPress
         If (e.KeyChar < "0"c Or e.KeyChar > "9"c) And (e.KeyChar < "A"c Or e.KeyChar > "Z"c) _
-        And (e.KeyChar < "`"c Or e.KeyChar > "i"c) And (e.KeyChar < "p"c Or e.KeyChar > "z"c) _
+        And (e.KeyChar < "`"c Or e.KeyChar > "o"c) And (e.KeyChar < "p"c Or e.KeyChar > "z"c) _
         And e.KeyChar <> Chr(8) And e.KeyChar <> ")"c Then
             e.KeyChar = Chr(0)
         End If
@@ -326,6 +326,7 @@ Public Class FRM_CLIENTES_DETALLE
             DC.Dispose()
             CARGAR_GRIDS(LID)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         Finally
             DB.Dispose()
         End Try
