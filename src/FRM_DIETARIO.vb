@@ -5,6 +5,7 @@ Public Class FRM_DIETARIO
     Dim HORA As String
     Dim COLUMNA As Integer
     Dim FILA As Integer
+    Dim STR_VALOR_INICIAL As String
 
     Private Sub FRM_DIETARIO_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         If Me.FormBorderStyle <> FormBorderStyle.None Then Me.FormBorderStyle = FormBorderStyle.None
@@ -98,6 +99,7 @@ Public Class FRM_DIETARIO
                                     ' A TIEMPO of 45 gives CONTROLC values 0, 15 and 30, which
                                     ' fills three rows starting at the booking's hour.
                                     For CONTROLC = 0 To STR_TIEMPO_OCUPADO - 15 Step 15
+                                        If NUM_FILA + CONTROL >= GRID_DIETARIO.Rows.Count Then Exit For
                                         GRID_DIETARIO(NUM_COLUMN, NUM_FILA + CONTROL).Tag = Datos_SQL("ID").ToString
                                         GRID_DIETARIO(NUM_COLUMN, NUM_FILA + CONTROL).Value = Datos_SQL("DESCRIPCION").ToString
                                         GRID_DIETARIO(NUM_COLUMN, NUM_FILA + CONTROL).Style.BackColor = Color.Yellow
@@ -131,6 +133,7 @@ Public Class FRM_DIETARIO
         ' M has index M.
         COLUMNA = GRID_DIETARIO.Columns.Item(GRID_DIETARIO.CurrentCell.ColumnIndex).Index
         FILA = GRID_DIETARIO.CurrentRow.Index
+        STR_VALOR_INICIAL = Convert.ToString(GRID_DIETARIO(COLUMNA, FILA).Value)
     End Sub
 
     Private Sub GRID_DIETARIO_CellLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GRID_DIETARIO.CellLeave
@@ -144,6 +147,7 @@ Public Class FRM_DIETARIO
         Dim STR_DESCRIPCION As String = GRID_DIETARIO(COLUMNA, FILA).Value
         ' Clearing the text does not delete the booking; only Delete or Backspace do that.
         If STR_DESCRIPCION = "" Then Exit Sub
+        If STR_DESCRIPCION = STR_VALOR_INICIAL Then Exit Sub
 
         SQL_FORM = "SELECT ID FROM CS_DIETARIO_RESERVAS WHERE FECHA = "
         SQL_FORM = SQL_FORM & SQL_FORMATO(FECHA.ToShortDateString, 1)
