@@ -35,8 +35,8 @@ Public Class FRM_EMAIL
         End If
 
         ' A leading 6 saves the number as mobile, anything else as landline; the one-character
-        ' string is converted to a number for this comparison.
-        If Strings.Left(Me.TXT_TELEFONO.Text, 1) = 6 Then
+        ' string is compared as text, so a non-digit simply counts as landline.
+        If Strings.Left(Me.TXT_TELEFONO.Text, 1) = "6" Then
             SQL = "UPDATE TBL_DATOS_CONTROL SET MOVIL = " & SQL_FORMATO(Me.TXT_TELEFONO.Text, 6) & " WHERE ACTIVO = -1"
         Else
             SQL = "UPDATE TBL_DATOS_CONTROL SET TELEFONO = " & SQL_FORMATO(Me.TXT_TELEFONO.Text, 6) & " WHERE ACTIVO = -1"
