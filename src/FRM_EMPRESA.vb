@@ -186,7 +186,7 @@ Public Class FRM_EMPRESA
 
         If Not ((e.KeyChar >= "0" And e.KeyChar <= "9") Or _
          (e.KeyChar >= "A" And e.KeyChar <= "Z") Or _
-         (e.KeyChar >= "`" And e.KeyChar <= "i") Or _
+         (e.KeyChar >= "`" And e.KeyChar <= "o") Or _
          (e.KeyChar >= "p" And e.KeyChar <= "z") Or _
          (e.KeyChar = Chr(8)) Or (e.KeyChar = ")")) _
          Then e.KeyChar = ""
