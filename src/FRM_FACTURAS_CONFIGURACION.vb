@@ -86,7 +86,9 @@ Public Class FRM_FACTURAS_CONFIGURACION
         DLG_IMAGEN.Filter = "Imagenes (*.png,*.bmp,*.jpeg,*.jpg,*.gif)|*.png;*.bmp;*.jpeg;*.jpg;*.gif"
 
         If DLG_IMAGEN.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            Dim IMG_ANTERIOR As Image = Me.PIC_LOGO.Image
             Me.PIC_LOGO.Image = Image.FromFile(DLG_IMAGEN.FileName)
+            If IMG_ANTERIOR IsNot Nothing Then IMG_ANTERIOR.Dispose()
         Else
             Me.PIC_LOGO.Image = My.Resources.Iconos.Imagine
             ' Cancelling also clears the path. Guardar writes DLG_IMAGEN.FileName to IMAGEN, so
