@@ -633,7 +633,7 @@ Public Class FRM_FACTURAS_DETALLE
         TXT_IVA.Text = STR_FORMATO(DBL_IVA.ToString, 3, 2)
         TXT_TOTAL.Text = STR_FORMATO(DBL_TOTAL.ToString, 3, 2)
 
-        If DBL_TOTAL > 0 Then
+        If DBL_TOTAL > 0 AndAlso LID_TIPO = 2 Then
             CMD_CREAR_FACTURA.Enabled = True
         Else
             CMD_CREAR_FACTURA.Enabled = False
@@ -706,6 +706,7 @@ Public Class FRM_FACTURAS_DETALLE
         If TypeOf e.Control Is TextBox Then
             Dim tb As TextBox = CType(e.Control, TextBox)
 
+            RemoveHandler tb.KeyPress, AddressOf VALIDAR_KEYPRESS
             AddHandler tb.KeyPress, _
                     AddressOf VALIDAR_KEYPRESS
         End If
@@ -976,7 +977,13 @@ Public Class FRM_FACTURAS_DETALLE
         End If
 
         If VALIDAR_CONTROLES() Then
-            GUARDAR()
+            If Not GUARDAR() Then
+                Exit Sub
+            End If
+            If INT_ACCION = 2 Then
+                INT_ACCION = 1
+                CARGAR(LID_LOCAL)
+            End If
 
             Select Case STR_TICKET
                 Case "0"
@@ -1025,6 +1032,7 @@ Public Class FRM_FACTURAS_DETALLE
     Private Sub CMD_CREAR_FACTURA_Click(sender As Object, e As EventArgs) Handles CMD_CREAR_FACTURA.Click
         If VALIDAR_CONTROLES() Then
             If GUARDAR() Then
+                INT_ACCION = 1
                 If GUARDAR_FACTURA() Then
                     MsgBox("FACTURA CREADA CORRECTAMENTE A PARTIR DEL TICKET")
                     CARGAR(LID_LOCAL)
@@ -1134,7 +1142,7 @@ Public Class FRM_FACTURAS_DETALLE
             LNG_REFERENCIA = SQL_FORMATO(GRID_LINEAS.Item(1, i).Value.ToString, 7)
             LNG_SALDO = LNG_SCALAR("SELECT STOCK FROM TBL_REFERENCIAS WHERE ID = " & LNG_REFERENCIA, "")
             LNG_CANTIDAD = CDbl(SQL_FORMATO(GRID_LINEAS.Item(4, i).Value.ToString, 7))
-            SQL_FORM = "UPDATE TBL_REFERENCIAS SET STOCK = " & LNG_SALDO + LNG_CANTIDAD & " WHERE ID = " & LNG_REFERENCIA
+            SQL_FORM = "UPDATE TBL_REFERENCIAS SET STOCK = " & LNG_SALDO + LNG_CANTIDAD & " WHERE ID = " & LNG_REFERENCIA & " AND MARCA <> 'SERVICIOS'"
             If Not SQL_QUERY(SQL_FORM) Then
                 MsgBox("ERROR ACTUALIZANDO EL STOCK", MsgBoxStyle.Exclamation)
                 GUARDAR_ABONO = False
