@@ -99,6 +99,7 @@ Public Class FRM_MAIN
             DR_DATOS.Close()
             CMD_COMANDO.Dispose()
         Catch EX As Exception
+            MsgBox("NO SE PUDIERON COMPROBAR LOS VENCIMIENTOS PROXIMOS: " & EX.Message, MsgBoxStyle.SystemModal)
         Finally
             OLDB_CONEXION.Dispose()
         End Try
