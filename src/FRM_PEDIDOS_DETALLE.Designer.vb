@@ -277,7 +277,7 @@ Partial Class FRM_PEDIDOS_DETALLE
         'Entregado
         '
         DataGridViewCellStyle3.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        DataGridViewCellStyle3.Format = "C2"
+        DataGridViewCellStyle3.Format = "N0"
         DataGridViewCellStyle3.NullValue = Nothing
         Me.Entregado.DefaultCellStyle = DataGridViewCellStyle3
         Me.Entregado.HeaderText = "Entregado"
