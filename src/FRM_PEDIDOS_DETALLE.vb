@@ -16,7 +16,7 @@ Public Class FRM_PEDIDOS_DETALLE
 
         Select Case sACCION
             Case Is = 1 : CARGAR(LID_LOCAL)
-            Case Is = 2 : DTP_FECHA.Focus()
+            Case Is = 2 : BLN_CARGAR_LINEAS = True : DTP_FECHA.Focus()
         End Select
 
         ShowDialog()
@@ -115,6 +115,8 @@ Public Class FRM_PEDIDOS_DETALLE
             RST_FORM.Close() : CMM_FORM.Dispose()
 
         Catch ex As Exception
+            MsgBox("ERROR CARGANDO LAS LINEAS DEL PEDIDO", MsgBoxStyle.Exclamation)
+            CMD_GUARDAR.Enabled = False
         Finally
             CON_FORM.Dispose()
             BLN_CARGAR_LINEAS = True
@@ -122,7 +124,7 @@ Public Class FRM_PEDIDOS_DETALLE
     End Sub
     Private Sub CMD_PROVEEDOR_NUEVO(ByVal sender As Object, ByVal e As System.EventArgs) Handles CMD_PROVEEDOR.Click
         FRM_PROVEEDORES_DETALLE.Ficha(2, 0)
-        LLENAR_COMBO(CMB_PROVEEDOR, "SELECT * FROM TBL_PROVEEDORES ORDER BY RAZON_SOCIAL", "RAZON_SOCIAL", "ID")
+        LLENAR_COMBO(CMB_PROVEEDOR, "SELECT * FROM TBL_PROVEEDORES WHERE ELIMINADO = 0 ORDER BY RAZON_SOCIAL", "RAZON_SOCIAL", "ID")
     End Sub
     Private Sub CMD_SALIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_SALIR.Click
         Me.Dispose()
@@ -466,6 +468,7 @@ Public Class FRM_PEDIDOS_DETALLE
 
             Dim TB As TextBox = CType(e.Control, TextBox)
 
+            RemoveHandler TB.KeyPress, AddressOf VALIDAR_KEYPRESS
             AddHandler TB.KeyPress, AddressOf VALIDAR_KEYPRESS
 
         End If
@@ -489,6 +492,7 @@ Public Class FRM_PEDIDOS_DETALLE
         Dim cmbBox As ComboBox = CType(sender, ComboBox)
 
         If GRID_LINEAS.CurrentCell.ColumnIndex = 2 Then
+            If cmbBox.SelectedIndex < 0 Then Exit Sub
             Dim CODIGO As String = cmbBox.Items(cmbBox.SelectedIndex).ToString
             Dim LID_CODIGO As Long = LNG_SCALAR("SELECT ID FROM TBL_REFERENCIAS WHERE CODIGO = " & SQL_FORMATO(CODIGO, 6), "")
             GRID_LINEAS.Item("id_referencia", GRID_LINEAS.CurrentRow.Index).Value = LID_CODIGO
