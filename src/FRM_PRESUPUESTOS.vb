@@ -14,6 +14,7 @@ Public Class FRM_PRESUPUESTOS
             Call LLENAR_GRID_PRESUPUESTOS(TXT_BUSCAR.Text)
             Me.TXT_BUSCAR.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -50,6 +51,7 @@ Public Class FRM_PRESUPUESTOS
             Call LLENAR_GRID_PRESUPUESTOS(TXT_BUSCAR.Text)
             TXT_BUSCAR.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     Private Sub TXT_BUSCAR_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXT_BUSCAR.TextChanged
