@@ -130,7 +130,7 @@ Public Class FRM_PROVEEDORES_DETALLE
         End If
     End Sub
     Private Sub TXT_DNI_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TXT_DNI.KeyPress
-        If Not (e.KeyChar >= Chr(48) And e.KeyChar <= Chr(57) Or e.KeyChar >= Chr(65) And e.KeyChar <= Chr(90) Or e.KeyChar >= Chr(96) And e.KeyChar <= Chr(105) Or e.KeyChar >= Chr(112) And e.KeyChar <= Chr(122) Or e.KeyChar = Chr(8) Or e.KeyChar = Chr(41)) Then
+        If Not (e.KeyChar >= Chr(48) And e.KeyChar <= Chr(57) Or e.KeyChar >= Chr(65) And e.KeyChar <= Chr(90) Or e.KeyChar >= Chr(97) And e.KeyChar <= Chr(122) Or e.KeyChar = Chr(8) Or e.KeyChar = Chr(41)) Then
             e.KeyChar = ""
         End If
     End Sub
