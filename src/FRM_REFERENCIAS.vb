@@ -62,6 +62,7 @@ Public Class FRM_REFERENCIAS
             Call LLENAR_GRID_REFERENCIAS(TXT_BUSCAR.Text)
             TXT_BUSCAR.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
 
         End Try
     End Sub
