@@ -32,7 +32,7 @@ Public Class FRM_REFERENCIAS_DETALLE
                 CARGAR(LID_LOCAL)
             Case 2
                 'insertar
-                TXT_CODIGO.Focus()
+                Me.ActiveControl = TXT_CODIGO
         End Select
 
         Me.ShowDialog()
