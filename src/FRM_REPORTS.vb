@@ -16,6 +16,19 @@ Public Class FRM_REPORTS
         If Me.FormBorderStyle <> FormBorderStyle.None Then Me.FormBorderStyle = FormBorderStyle.None
     End Sub
 
+    Private Sub FRM_REPORTS_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        LIBERAR_INFORME()
+    End Sub
+
+    Private Sub LIBERAR_INFORME()
+        Dim RPT_ACTUAL As ReportDocument = TryCast(CRVISOR.ReportSource, ReportDocument)
+        CRVISOR.ReportSource = Nothing
+        If RPT_ACTUAL IsNot Nothing Then
+            RPT_ACTUAL.Close()
+            RPT_ACTUAL.Dispose()
+        End If
+    End Sub
+
     Private Sub FRM_REPORTS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'CARGAMOS COLORES
@@ -33,6 +46,7 @@ Public Class FRM_REPORTS
                      Optional ByVal NUMERO_COPIAS As Integer = 1, Optional ByVal IMPRESORA As String = "", Optional ByVal OPCIONES_ADICIONALES As Boolean = False)
 
         STR_INFORME_CARGADO = STR_REPORT
+        LIBERAR_INFORME()
 
         'CREAMOS EL INFORME
         '------------------------------------------
@@ -130,9 +144,14 @@ Public Class FRM_REPORTS
             If BOOL_VISTA_PREVIA Then CARGAR_PANTALLA(Me, True)
 
         Catch ex As Exception
-            ' When printing directly, errors are dropped without a message.
-            If BOOL_LANZAR_IMPRESION Then Exit Sub
             MsgBox(ex.Message, MsgBoxStyle.Critical, "General Error")
+        Finally
+            ' Without a preview the document is not kept for the viewer.
+            If Not BOOL_VISTA_PREVIA Then
+                CRVISOR.ReportSource = Nothing
+                MY_IR_DOCUMENT_RPT.Close()
+                MY_IR_DOCUMENT_RPT.Dispose()
+            End If
         End Try
 
     End Sub
@@ -189,7 +208,7 @@ Public Class FRM_REPORTS
                 If Not IsNumeric(STR_VALOR) Then
                     MsgBox("DEBE INTRODUCIR UN NUMERO DE EMPLEADO VALIDO")
                     Exit Sub
-                ElseIf STR_VALOR < 0 Or STR_VALOR > 10 Then
+                ElseIf STR_VALOR < 1 Or STR_VALOR > 10 Or Int(CDbl(STR_VALOR)) <> CDbl(STR_VALOR) Then
                     MsgBox("DEBE INTRODUCIR UN NUMERO DE EMPLEADO DEL 1 AL 10")
                     Exit Sub
                 End If

@@ -72,6 +72,16 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             DataSource = DS
         End Sub
 
+        ''' <summary>Lets go of the loaded report and its data.</summary>
+        Public Sub Close()
+            FileName = ""
+            DataSource = Nothing
+        End Sub
+
+        Public Sub Dispose()
+            Close()
+        End Sub
+
         Public Sub PrintToPrinter(ByVal COPIAS As Integer, ByVal INTERCALAR As Boolean, ByVal DESDE As Integer, ByVal HASTA As Integer)
             'No printer on this machine: nothing is printed.
         End Sub
