@@ -64,10 +64,10 @@ Public Class FRM_SMS_CONFIGURACION
 
     Private Sub GUARDAR()
         ' // BUSCAMOS SI EXISTE UN REGISTRO
-        LID_LOCAL = MOD_ACCESO_DATOS.LNG_SCALAR("SELECT COUNT(ID) AS CUENTA FROM TBL_AUX_SMS", "")
-        ' An empty table takes the INSERT branch; any other count takes the UPDATE branch.
+        LID_LOCAL = MOD_ACCESO_DATOS.LNG_SCALAR("SELECT TOP 1 ID FROM TBL_AUX_SMS ORDER BY ID ASC", "")
+        ' When no row is found the INSERT branch runs; an existing ID takes the UPDATE branch.
         Select Case LID_LOCAL
-            Case 0
+            Case Is <= 0
                 SQL_FORM = "INSERT INTO TBL_AUX_SMS (USUARIO, CONTRASEÑA, REMITENTE, MENSAJE, CUMPLEAÑOS)"
                 SQL_FORM = SQL_FORM & " VALUES (" & MOD_OPERACIONES.SQL_FORMATO(TXT_USUARIO.Text, 6) & ","
                 SQL_FORM = SQL_FORM & MOD_OPERACIONES.SQL_FORMATO(TXT_PASSWORD.Text, 6) & ","
