@@ -28,7 +28,7 @@ Public Class FRM_VENCIMIENTOS
             TXT_BUSCAR.Focus()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
@@ -82,7 +82,7 @@ Public Class FRM_VENCIMIENTOS
             TXT_BUSCAR.Focus()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
