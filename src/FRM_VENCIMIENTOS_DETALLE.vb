@@ -193,6 +193,8 @@ Public Class FRM_VENCIMIENTOS_DETALLE
             BLN_CARGAR_LINEAS = False
             CARGAR_TOTALES(LID)
         Catch ex As Exception
+            BLN_CARGAR_LINEAS = False
+            MsgBox("ERROR CARGANDO LAS LINEAS DEL REGISTRO: " & LID, MsgBoxStyle.Exclamation)
 
         Finally
             SQL_CON.Dispose()
@@ -413,7 +415,7 @@ Public Class FRM_VENCIMIENTOS_DETALLE
     Private Sub CMD_PROVEEDOR_NUEVO(ByVal sender As Object, ByVal e As System.EventArgs) Handles CMD_PROVEEDOR.Click
         FRM_PROVEEDORES_DETALLE.Ficha(2, 0)
         ' Refilled after the call returns so a supplier just created can be picked straight away.
-        LLENAR_COMBO(CMB_PROVEEDOR, "SELECT * FROM TBL_PROVEEDORES ORDER BY RAZON_SOCIAL", "RAZON_SOCIAL", "ID")
+        LLENAR_COMBO(CMB_PROVEEDOR, "SELECT * FROM TBL_PROVEEDORES WHERE ELIMINADO = 0 ORDER BY RAZON_SOCIAL", "RAZON_SOCIAL", "ID")
     End Sub
     Private Sub CALCULAR_TOTALES()
         Dim DBL_BASE_IMPONIBLE, DBL_IVA, DBL_TOTAL As Double
@@ -450,6 +452,7 @@ Public Class FRM_VENCIMIENTOS_DETALLE
             Dim VALIDACION As TextBox = CType(E.Control, TextBox)
             ' The grid shares one editing TextBox across its text columns, so the handler itself
             ' checks which column is being edited.
+            RemoveHandler VALIDACION.KeyPress, AddressOf VALIDAR_KEYPRESS
             AddHandler VALIDACION.KeyPress, AddressOf VALIDAR_KEYPRESS
         End If
     End Sub
@@ -670,7 +673,7 @@ Public Class FRM_VENCIMIENTOS_DETALLE
             ' ID assigned during the save.
             GUARDAR()
             ' The report is filtered to this record's ID only.
-            FRM_REPORTS.FICHA("VENCIMIENTO.RPT", "{CS_REPORT_VENCIMIENTOS_RESUMEN.ID} = " & LID_LOCAL, True, False, 1, "", False)
+            If Me.IsDisposed Then FRM_REPORTS.FICHA("VENCIMIENTO.RPT", "{CS_REPORT_VENCIMIENTOS_RESUMEN.ID} = " & LID_LOCAL, True, False, 1, "", False)
         End If
     End Sub
 
