@@ -271,6 +271,7 @@ Module MOD_ACCESO_DATOS
             MsgBox("NO SE HA PODIDO CONECTAR CON EL SERVIDOR ... ", MsgBoxStyle.Exclamation)
             Return False
         Finally
+            CN.Dispose()
             CN = Nothing
         End Try
 
@@ -300,9 +301,14 @@ Module MOD_ACCESO_DATOS
                 Return 1
             Else
                 If BLN_AUTONUMERICO Then
-                    If LNG_SCALAR("SELECT COUNT(*) FROM DBO." & STR_TABLA) = 0 Then
+                    If LNG_SCALAR("SELECT COUNT(*) FROM DBO." & STR_TABLA, CADENA_CONEXION) = 0 Then
                         'Si las autonumericas estan a cero se limpia la tabla
-                        SQL_QUERY("TRUNCATE TABLE " & STR_TABLA)
+                        Try
+                            CM = New OleDbCommand("TRUNCATE TABLE " & STR_TABLA, CN)
+                            CM.ExecuteNonQuery()
+                        Catch EX As OleDbException
+                            MsgBox(EX.Message)
+                        End Try
                         Return 1
                     End If
                 End If
@@ -388,7 +394,7 @@ Module MOD_ACCESO_DATOS
 
         If STR_TABLE_CONTROL <> "" Then
 
-            If STR_REPORT = "PRESUPUESTO.RPT" Or STR_REPORT = "FACTURA VENTA A4.RPT" Or STR_REPORT = "CLIENTE OPTOMETRIA.RPT" Then
+            If UCase(STR_REPORT) = "PRESUPUESTO.RPT" Or UCase(STR_REPORT) = "FACTURA VENTA A4.RPT" Or UCase(STR_REPORT) = "CLIENTE OPTOMETRIA.RPT" Then
 
                 DS_ERP.Tables.Add(DTT)
                 DS_ERP.Tables(0).TableName = "CS_REPORT_DATOS_CONTROL"
@@ -457,7 +463,9 @@ Module MOD_ACCESO_DATOS
         If STR_IMAGE = "" Then
             DR("IMAGEN") = IMAGETOBYTE(My.Resources.Iconos.Imagine)
         Else
-            DR("IMAGEN") = IMAGETOBYTE(Image.FromFile(STR_IMAGE))
+            Using IMG As Image = Image.FromFile(STR_IMAGE)
+                DR("IMAGEN") = IMAGETOBYTE(IMG)
+            End Using
         End If
 
 
@@ -478,7 +486,7 @@ Module MOD_ACCESO_DATOS
                 Dim DATA_IMAGEN() As Byte
                 Dim MS As New System.IO.MemoryStream
                 PIMAGEN.Save(MS, PIMAGEN.RawFormat)
-                DATA_IMAGEN = MS.GetBuffer
+                DATA_IMAGEN = MS.ToArray
                 MS.Close()
                 Return DATA_IMAGEN
             Else
