@@ -44,8 +44,10 @@ Module MOD_ENVIOS
             URL = "http://www.innovasms.com/ws3/enviar.aspx?login=" & Uri.EscapeDataString(STR_USUARIO_SMS) & "&password=" &
             Uri.EscapeDataString(STR_PASSWORD_SMS) & "&consulta=creditos"
             REQUEST = WebRequest.Create(URL)
-            READER = New StreamReader(REQUEST.GetResponse().GetResponseStream())
-            RETURN_CREDITO = READER.ReadLine
+            Using RESPONSE As WebResponse = REQUEST.GetResponse()
+                READER = New StreamReader(RESPONSE.GetResponseStream())
+                RETURN_CREDITO = READER.ReadLine
+            End Using
             READER.Dispose()
 
             If RETURN_CREDITO > 0 Then
@@ -94,46 +96,51 @@ Module MOD_ENVIOS
         Uri.EscapeDataString(STR_PASSWORD_SMS) & "&origen=" & Uri.EscapeDataString(STR_REMITENTE_SMS) &
         "&destino=" & Uri.EscapeDataString(TELEFONO) & "&mensaje=" & Uri.EscapeDataString(MENSAJE)
 
-        REQUEST = WebRequest.Create(URL)
-        REQUEST.Timeout = 1000
+        Try
+            REQUEST = WebRequest.Create(URL)
+            REQUEST.Timeout = 1000
 
-        Application.DoEvents()
+            Application.DoEvents()
 
-        READER = New StreamReader(REQUEST.GetResponse().GetResponseStream())
-        ERROR_RESPUESTA = READER.ReadLine           ' Leemos la respuesta
-        READER.Dispose()
+            READER = New StreamReader(REQUEST.GetResponse().GetResponseStream())
+            ERROR_RESPUESTA = READER.ReadLine           ' Leemos la respuesta
+            READER.Dispose()
 
 
-        Select Case CLng(ERROR_RESPUESTA)
+            Select Case CLng(ERROR_RESPUESTA)
 
-            Case 0
-                ENVIAR_SMS = True
-            Case 921
-                If BLN_AVISOS = True Then
-                    MsgBox("EL USUARIO NO DISPONE DE CREDITOS")
-                End If
-            Case 901
-                If BLN_AVISOS = True Then
-                    MsgBox("LOS PARAMETROS ESPECIFICADOS SON INCORRECTOS")
-                End If
-            Case 1005
-                If BLN_AVISOS = True Then
-                    MsgBox("ERROR EN EL LOGIN")
-                End If
-            Case 2021
-                If BLN_AVISOS = True Then
-                    MsgBox("ERROR EN EL REMITENTE (DEBE ESTAR ENTRE 4 Y 11 CARACTERES)")
-                End If
-            Case 2015, 2017
-                If BLN_AVISOS = True Then
-                    MsgBox("EL TELEFONO DE DESTINO NO ES CORRECTO")
-                End If
-            Case 2005
-                If BLN_AVISOS = True Then
-                    MsgBox("ERROR EN EL ENVÍO")
-                End If
+                Case 0
+                    ENVIAR_SMS = True
+                Case 921
+                    If BLN_AVISOS = True Then
+                        MsgBox("EL USUARIO NO DISPONE DE CREDITOS")
+                    End If
+                Case 901
+                    If BLN_AVISOS = True Then
+                        MsgBox("LOS PARAMETROS ESPECIFICADOS SON INCORRECTOS")
+                    End If
+                Case 1005
+                    If BLN_AVISOS = True Then
+                        MsgBox("ERROR EN EL LOGIN")
+                    End If
+                Case 2021
+                    If BLN_AVISOS = True Then
+                        MsgBox("ERROR EN EL REMITENTE (DEBE ESTAR ENTRE 4 Y 11 CARACTERES)")
+                    End If
+                Case 2015, 2017
+                    If BLN_AVISOS = True Then
+                        MsgBox("EL TELEFONO DE DESTINO NO ES CORRECTO")
+                    End If
+                Case 2005
+                    If BLN_AVISOS = True Then
+                        MsgBox("ERROR EN EL ENVÍO")
+                    End If
 
-        End Select
+            End Select
+
+        Catch ex As Exception
+            ENVIAR_SMS = False
+        End Try
 
     End Function
 
@@ -231,9 +238,12 @@ Module MOD_ENVIOS
                 TRAE_MENSAJE.Attachments.Add(ADJUNTO)
             End If
 
-            ClienteSMTP.Send(TRAE_MENSAJE) 'ENVIAR MENSAJE
-
-            TRAE_MENSAJE.Dispose()
+            Try
+                ClienteSMTP.Send(TRAE_MENSAJE) 'ENVIAR MENSAJE
+            Finally
+                TRAE_MENSAJE.Dispose()
+                ClienteSMTP.Dispose()
+            End Try
 
             ENVIAR_EMAIL = True
 
@@ -289,18 +299,19 @@ Module MOD_ENVIOS
             '=== CLIENTE VALIDO ===
 
             If LECTOR.HasRows = True Then
-                If LNG_CREDITO >= LECTOR.RecordsAffected Then
+                If LNG_CREDITO >= LNG_SCALAR(SQL_SEARCH.Replace("SELECT *", "SELECT COUNT(*)"), "") Then
                     Do While LECTOR.Read
                         If LECTOR("MOVIL").ToString.Trim = "" Then
                             Continue Do
                         End If
 
                         'VALIDADO Y ENVIADO ENVIAR MENSAJE
-                        ENVIAR_SMS(LECTOR("MOVIL").ToString, STR_MENSAJE)
+                        If ENVIAR_SMS(LECTOR("MOVIL").ToString, STR_MENSAJE) Then
 
-                        'ENVIADO -1 BBDD
-                        SQL_QUERY("UPDATE TBL_SMS_CUMPLEAÑOS SET ENVIADO = -1 " & _
-                                  "WHERE ID_CLIENTE = " & LECTOR("ID").ToString)
+                            'ENVIADO -1 BBDD
+                            SQL_QUERY("UPDATE TBL_SMS_CUMPLEAÑOS SET ENVIADO = -1 " & _
+                                      "WHERE ID_CLIENTE = " & LECTOR("ID").ToString)
+                        End If
                     Loop
                 End If
             End If
