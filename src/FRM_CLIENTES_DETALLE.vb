@@ -586,6 +586,7 @@ Public Class FRM_CLIENTES_DETALLE
             FRM_FACTURAS_DETALLE.Ficha(1, CLng(GRID_TICKETS.CurrentRow.Cells("ID").Value))
             CARGAR_GRIDS(LID_LOCAL)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -595,6 +596,7 @@ Public Class FRM_CLIENTES_DETALLE
             FRM_IMPAGADOS_DETALLE.Ficha(1, CLng(GRID_ENCARGOS.CurrentRow.Cells("ID").Value))
             CARGAR_GRIDS(LID_LOCAL)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -604,6 +606,7 @@ Public Class FRM_CLIENTES_DETALLE
             FRM_CLIENTES_OPTOMETRIA.Ficha(1, LID_LOCAL, CLng(GRID_OPTOMETRIA.CurrentRow.Cells("ID").Value))
             LLENAR_GRID(GRID_OPTOMETRIA, "SELECT * FROM CS_CLIENTES_OPTOMETRIA WHERE ID_CLIENTE =" & LID_LOCAL & " ORDER BY FECHA", True)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -613,6 +616,7 @@ Public Class FRM_CLIENTES_DETALLE
             FRM_CLIENTES_lentillas.Ficha(1, LID_LOCAL, CLng(GRID_LENTILLAS.CurrentRow.Cells("ID").Value))
             LLENAR_GRID(GRID_LENTILLAS, "SELECT * FROM CS_CLIENTES_CONTACTOLOGIA WHERE ID_CLIENTE =" & LID_LOCAL & " ORDER BY FECHA", True)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 End Class

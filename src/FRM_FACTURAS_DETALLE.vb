@@ -233,6 +233,8 @@ Public Class FRM_FACTURAS_DETALLE
             Call CARGAR_TOTALES(LID)
 
         Catch ex As Exception
+            BLN_CARGAR_LINEAS = False
+            MsgBox("ERROR CARGANDO LAS LINEAS DEL REGISTRO: " & LID, MsgBoxStyle.Exclamation)
         Finally
             cn3.Dispose()
         End Try

@@ -277,6 +277,8 @@ Public Class FRM_IMPAGADOS_DETALLE
             CALCULAR_TOTALES()
 
         Catch ex As Exception
+            BLN_CARGAR_LINEAS = False
+            MsgBox("ERROR CARGANDO LAS LINEAS DEL REGISTRO: " & LID, MsgBoxStyle.Exclamation)
         Finally
             CONEXION.Dispose()
         End Try

@@ -173,6 +173,8 @@ Public Class FRM_PRESUPUESTOS_DETALLE
 
 
         Catch ex As Exception
+            BLN_CARGAR_LINEAS = False
+            MsgBox("ERROR CARGANDO LAS LINEAS DEL REGISTRO: " & LID, MsgBoxStyle.Exclamation)
         Finally
             CONEXION.Dispose()
         End Try
