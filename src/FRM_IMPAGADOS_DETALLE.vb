@@ -991,6 +991,7 @@ Public Class FRM_IMPAGADOS_DETALLE
             Dim tb As TextBox = e.Control
             ' Every text cell of the grid gets this filter. VALIDAR_KEYPRESS checks the column
             ' itself.
+            RemoveHandler tb.KeyPress, AddressOf VALIDAR_KEYPRESS
             AddHandler tb.KeyPress, AddressOf VALIDAR_KEYPRESS
         End If
 

@@ -517,6 +517,7 @@ Public Class FRM_PRESUPUESTOS_DETALLE
     Private Sub GRID_LINEAS_EDITINGCONTROLSHOWING(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles GRID_LINEAS.EditingControlShowing
         If TypeOf e.Control Is TextBox Then
             Dim txt As TextBox = DirectCast(e.Control, TextBox)
+            RemoveHandler txt.KeyPress, AddressOf VALIDAR_KEYPRESS
             AddHandler txt.KeyPress, AddressOf VALIDAR_KEYPRESS
         End If
 
