@@ -862,7 +862,7 @@ Public Class FRM_IMPAGADOS_DETALLE
                 LNG_STOCK_ACTUAL = CLng(CDbl(SQL_FORMATO(GRID_LINEAS.Item(4, INT_J).Value.ToString, 7)))
 
                 ' If this update fails, the ticket line above is already stored.
-                SQL_FORM = "UPDATE TBL_REFERENCIAS SET STOCK = " & LNG_STOCK_BASE - LNG_STOCK_ACTUAL & " WHERE ID = " & LNG_ID_REFERENCIA
+                SQL_FORM = "UPDATE TBL_REFERENCIAS SET STOCK = " & LNG_STOCK_BASE - LNG_STOCK_ACTUAL & " WHERE ID = " & LNG_ID_REFERENCIA & " AND MARCA <> 'SERVICIOS'"
                 If Not SQL_QUERY(SQL_FORM) Then
                     MsgBox("ERROR ACTUALIZANDO EL STOCK", MsgBoxStyle.Exclamation)
                     Return False

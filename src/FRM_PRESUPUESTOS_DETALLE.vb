@@ -785,7 +785,7 @@ Public Class FRM_PRESUPUESTOS_DETALLE
 
                 'ACTUALIZAMOS EL STOCK CON LO DEVUELTO
                 LNG_CANTIDAD = CLng(CDbl(SQL_FORMATO(Me.GRID_LINEAS.Item(4, I).Value.ToString, 7)))
-                SQL_FORM = "UPDATE TBL_REFERENCIAS SET STOCK = " & LNG_STOCK - LNG_CANTIDAD & " WHERE ID = " & LNG_ID_REFERENCIA
+                SQL_FORM = "UPDATE TBL_REFERENCIAS SET STOCK = " & LNG_STOCK - LNG_CANTIDAD & " WHERE ID = " & LNG_ID_REFERENCIA & " AND MARCA <> 'SERVICIOS'"
                 If Not SQL_QUERY(SQL_FORM) Then
                     MsgBox("ERROR ACTUALIZANDO EL STOCK", MsgBoxStyle.Exclamation)
                     Return False
