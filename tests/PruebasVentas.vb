@@ -57,6 +57,38 @@ Public Class PruebasVentas
     End Sub
 
     <Fact>
+    Public Sub Imprimir_o_facturar_un_ticket_nuevo_y_luego_guardar_no_lo_duplica()
+        SaveSetting("ERP_OPTICAS", "CONFIG", "IMPRESION_DIRECTA", 1)
+        Dim RELOJ = ContestarMensajes()
+        Try
+            AlAbrir(Of FRM_FACTURAS_DETALLE)(Sub(D)
+                                                 Lineas(D.GRID_LINEAS)
+                                                 Pulsar(D.CMD_IMPRIMIR)
+                                                 Pulsar(D.CMD_IMPRIMIR)
+                                                 Pulsar(D.CMD_GUARDAR)
+                                             End Sub)
+            Global.ERP_OPTICAS.My.MyProject.Forms.FRM_FACTURAS_DETALLE.Ficha(2, LID_CLIENTE)
+            AlAbrir(Of FRM_FACTURAS_DETALLE)(Sub(D)
+                                                 Lineas(D.GRID_LINEAS)
+                                                 ' Editar la cantidad recalcula los totales y habilita Crear factura.
+                                                 D.GRID_LINEAS.CurrentCell = D.GRID_LINEAS(4, 0)
+                                                 D.GRID_LINEAS.BeginEdit(True)
+                                                 D.GRID_LINEAS.EndEdit()
+                                                 Pulsar(D.CMD_CREAR_FACTURA)
+                                                 Pulsar(D.CMD_GUARDAR)
+                                             End Sub)
+            Global.ERP_OPTICAS.My.MyProject.Forms.FRM_FACTURAS_DETALLE.Ficha(2, LID_CLIENTE)
+        Finally
+            RELOJ.Stop()
+            SaveSetting("ERP_OPTICAS", "CONFIG", "IMPRESION_DIRECTA", 0)
+        End Try
+        Assert.Equal({"FACTURA CREADA CORRECTAMENTE A PARTIR DEL TICKET"}, MENSAJES)
+        Assert.Equal(2L, LNG_SCALAR("SELECT COUNT(*) FROM TBL_FACTURAS_CABECERAS WHERE TIPO = 2"))
+        Assert.Equal(1L, LNG_SCALAR("SELECT COUNT(*) FROM TBL_FACTURAS_CABECERAS WHERE TIPO = 1"))
+        Assert.Equal(6L, LNG_SCALAR("SELECT STOCK FROM TBL_REFERENCIAS WHERE ID = " & LID_GAFAS))
+    End Sub
+
+    <Fact>
     Public Sub Presupuesto_guarda_totales_y_da_un_ticket_que_se_abre()
         Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
         Dim RELOJ = ContestarMensajes()
