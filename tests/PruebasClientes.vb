@@ -164,4 +164,29 @@ Public Class PruebasClientes
         Assert.Equal(0L, LNG_SCALAR("SELECT COUNT(*)" & CRITERIO))
         G.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub Dietario_muestra_las_citas_largas_y_no_las_cambia_al_recorrerlas()
+        Dim DIA = Today.AddDays(2)
+        Dim G = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_DIETARIO
+        G.Show()
+        ' Una cita de 45 minutos a las 10:00 y otra de 30 en la última hora del dietario.
+        Dim ULTIMA = CStr(G.GRID_DIETARIO(0, G.GRID_DIETARIO.Rows.Count - 1).Value)
+        For Each CITA In {"#10:00:00#, 45, 'LENTILLAS A LUIS'", "#" & ULTIMA & "#, 30, 'ULTIMA'"}
+            SQL_QUERY("INSERT INTO TBL_DIETARIO (FECHA, HORA, TIEMPO, DESCRIPCION, EMPLEADO) VALUES (" & SQL_FORMATO(DIA.ToShortDateString, 1) & ", " & CITA & ", 1)")
+        Next
+        Dim RELOJ = ContestarMensajes()
+        G.MC_CALENDARIO.SetDate(DIA)
+        Dim FILA = G.GRID_DIETARIO.Rows.Cast(Of DataGridViewRow).First(Function(R) CStr(R.Cells(0).Value) = "10:00:00").Index
+        Assert.Equal({"LENTILLAS A LUIS", "LENTILLAS A LUIS", "LENTILLAS A LUIS", ""}, Enumerable.Range(FILA, 4).Select(Function(N) CStr(G.GRID_DIETARIO(1, N).Value)))
+        Assert.Equal("ULTIMA", CStr(G.GRID_DIETARIO(1, G.GRID_DIETARIO.Rows.Count - 1).Value))
+        G.GRID_DIETARIO.CurrentCell = G.GRID_DIETARIO(1, FILA)
+        G.GRID_DIETARIO.CurrentCell = G.GRID_DIETARIO(1, FILA + 1)
+        G.GRID_DIETARIO.CurrentCell = G.GRID_DIETARIO(2, FILA + 1)
+        RELOJ.Stop()
+        Assert.Equal("", String.Join("|", MENSAJES))
+        Assert.Equal(2L, LNG_SCALAR("SELECT COUNT(*) FROM TBL_DIETARIO WHERE FECHA = " & SQL_FORMATO(DIA.ToShortDateString, 1)))
+        Assert.Equal(45L, LNG_SCALAR("SELECT TIEMPO FROM TBL_DIETARIO WHERE HORA = #10:00:00#"))
+        G.Dispose()
+    End Sub
 End Class
