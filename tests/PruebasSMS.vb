@@ -66,6 +66,8 @@ Public Class PruebasSMS
     <Fact>
     Public Sub Al_iniciar_se_felicita_a_quien_cumple_anos_hoy()
         SQL_QUERY("UPDATE TBL_AUX_SMS SET CUMPLEAÑOS = -1")
+        ' EVA también cumple hoy, pero la pasarela rechaza su móvil: queda por felicitar.
+        SQL_QUERY("INSERT INTO TBL_CLIENTES (CODIGO, NOMBRE, MOVIL, ENVIAR, FECHA_NACIMIENTO, ELIMINADO) VALUES ('00003', 'EVA', '123', -1, " & SQL_FORMATO(Today.AddYears(-40).ToShortDateString, 1) & ", 0)")
         Dim F = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_MAIN
         F.INICIAR_PROGRAMA()
         ' BW_INICIALIZAR vuelve a habilitar MN_CONFIGURACIONES cuando acaba.
@@ -78,6 +80,7 @@ Public Class PruebasSMS
         Assert.Equal(4L, PASARELA.CREDITOS("OPTICA"))
         Assert.Equal({"611222333" & vbTab & "FELICIDADES"}, IO.File.ReadAllLines(PASARELA.ENVIADOS).Select(Function(L) String.Join(vbTab, L.Split(vbTab).Skip(3))))
         Assert.Equal(-1L, LNG_SCALAR("SELECT ENVIADO FROM TBL_SMS_CUMPLEAÑOS WHERE ID_CLIENTE = (SELECT ID FROM TBL_CLIENTES WHERE NOMBRE = 'LUIS')"))
+        Assert.Equal(0L, LNG_SCALAR("SELECT ENVIADO FROM TBL_SMS_CUMPLEAÑOS WHERE ID_CLIENTE = (SELECT ID FROM TBL_CLIENTES WHERE NOMBRE = 'EVA')"))
     End Sub
 
     <Fact>
