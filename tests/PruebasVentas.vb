@@ -59,6 +59,7 @@ Public Class PruebasVentas
     <Fact>
     Public Sub Imprimir_o_facturar_un_ticket_nuevo_y_luego_guardar_no_lo_duplica()
         SaveSetting("ERP_OPTICAS", "CONFIG", "IMPRESION_DIRECTA", 1)
+        Dim FACTURA_DE_FACTURA As Boolean = True
         Dim RELOJ = ContestarMensajes()
         Try
             AlAbrir(Of FRM_FACTURAS_DETALLE)(Sub(D)
@@ -75,6 +76,7 @@ Public Class PruebasVentas
                                                  D.GRID_LINEAS.BeginEdit(True)
                                                  D.GRID_LINEAS.EndEdit()
                                                  Pulsar(D.CMD_CREAR_FACTURA)
+                                                 FACTURA_DE_FACTURA = D.CMD_CREAR_FACTURA.Enabled
                                                  Pulsar(D.CMD_GUARDAR)
                                              End Sub)
             Global.ERP_OPTICAS.My.MyProject.Forms.FRM_FACTURAS_DETALLE.Ficha(2, LID_CLIENTE)
@@ -85,6 +87,7 @@ Public Class PruebasVentas
         Assert.Equal({"FACTURA CREADA CORRECTAMENTE A PARTIR DEL TICKET"}, MENSAJES)
         Assert.Equal(2L, LNG_SCALAR("SELECT COUNT(*) FROM TBL_FACTURAS_CABECERAS WHERE TIPO = 2"))
         Assert.Equal(1L, LNG_SCALAR("SELECT COUNT(*) FROM TBL_FACTURAS_CABECERAS WHERE TIPO = 1"))
+        Assert.False(FACTURA_DE_FACTURA)
         Assert.Equal(6L, LNG_SCALAR("SELECT STOCK FROM TBL_REFERENCIAS WHERE ID = " & LID_GAFAS))
     End Sub
 
