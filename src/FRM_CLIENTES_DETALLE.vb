@@ -504,7 +504,7 @@ Public Class FRM_CLIENTES_DETALLE
         MsgBox("PARA PERSONALIZAR LAS FICHAS DEBE PONERSE EN CONTACTO CON NORTEVISTA SISTEMAS T:900000000 EMAIL:SOPORTE@NORTEVISTA.EXAMPLE", MsgBoxStyle.OkOnly)
     End Sub
 
-    Private Sub CMD_OPTOPMETRIA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_OPTOMETRIA.Click
+    Private Sub CMD_OPTOMETRIA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_OPTOMETRIA.Click
         ' The third argument 0 opens a new eye test. The grid is reloaded after the modal form
         ' closes so the new row shows.
         FRM_CLIENTES_OPTOMETRIA.Ficha(2, LID_LOCAL, 0)

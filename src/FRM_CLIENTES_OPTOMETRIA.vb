@@ -13,7 +13,7 @@ Public Class FRM_CLIENTES_OPTOMETRIA
         Me.Dispose()
     End Sub
 
-    Private Sub FRM_CLIENTES_COLOR_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub FRM_CLIENTES_OPTOMETRIA_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ASIGNAR_COLOR_FORM(Me)
     End Sub
 

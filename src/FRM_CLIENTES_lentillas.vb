@@ -11,7 +11,7 @@ Public Class FRM_CLIENTES_lentillas
     Call Me.Dispose()
   End Sub
 
-  Private Sub FRM_CLIENTES_COLOR_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub FRM_CLIENTES_lentillas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     Call ASIGNAR_COLOR_FORM(Me)
 

@@ -1,6 +1,6 @@
 Public Class FRM_DBASE
 
-    Private Sub FRM_BASE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FRM_DBASE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         TXT_BASE_DATOS.Text = STR_DBASE
         TXT_INFORMES.Text = RUTA_REPORTS

@@ -33,7 +33,7 @@ Public Class FRM_IMPAGADOS_DETALLE
 
 #Region "INICIO"
 
-    Private Sub FRM_GASTOS_DETALLE_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FRM_IMPAGADOS_DETALLE_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ASIGNAR_COLOR_FORM(Me)
     End Sub
 

@@ -4,7 +4,7 @@ Public Class FRM_PEDIDOS_DETALLE
     Dim SQL_FORM As String = ""
     Dim BLN_CARGAR_LINEAS As Boolean = False
 
-    Private Sub FRM_GASTOS_DETALLE_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub FRM_PEDIDOS_DETALLE_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ASIGNAR_COLOR_FORM(Me)
     End Sub
     Public Sub Ficha(ByVal sACCION As Integer, Optional ByVal LID As Long = 0)

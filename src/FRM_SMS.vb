@@ -11,7 +11,7 @@ Public Class FRM_SMS
 
 
 #Region "EVENTOS FORMULARIO"
-    Private Sub FRM_CLIENTES_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub FRM_SMS_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' Any resize removes the window border.
         If Me.FormBorderStyle <> Windows.Forms.FormBorderStyle.None Then Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
     End Sub

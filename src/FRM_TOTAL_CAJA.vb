@@ -7,7 +7,7 @@ Public Class FRM_TOTAL_CAJA
     ''' <summary>
     ''' A pending STR_ERROR shuts the application down before the form is set up.
     ''' </summary>
-    Private Sub FRM_CAJA_ARQUEO_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FRM_TOTAL_CAJA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If STR_ERROR <> "" Then
             Dim STR_TEXTO = STR_ERROR & vbCrLf & "Póngase en contacto con Callavo. " & vbCrLf & "Teléfonos: 900000000 / 900000001 Email:soporte@empresa.example"
             FRM_MAIN.Hide()
