@@ -250,51 +250,51 @@ Public Class FRM_MAIN
         Next
     End Sub
 
-    Private Sub ToolStripButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_DIETARIO.Click
+    Private Sub CMD_DIETARIO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_DIETARIO.Click
         CARGAR_PANTALLA(FRM_DIETARIO, False)
     End Sub
 
-    Private Sub SalirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MN_SALIR.Click
+    Private Sub MN_SALIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MN_SALIR.Click
         SALIR_APLICACION(True)
     End Sub
 
-    Private Sub ToolStripButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_CLIENTES.Click
+    Private Sub CMD_CLIENTES_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_CLIENTES.Click
         CARGAR_PANTALLA(FRM_CLIENTES, False)
     End Sub
 
-    Private Sub DatosDeLaEmpresaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MN_EMPRESA.Click
+    Private Sub MN_EMPRESA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MN_EMPRESA.Click
         FRM_EMPRESA.ShowDialog()
     End Sub
 
-    Private Sub ToolStripButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_PROVEEDORES.Click
+    Private Sub CMD_PROVEEDORES_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_PROVEEDORES.Click
         CARGAR_PANTALLA(FRM_PROVEEDORES, False)
     End Sub
 
-    Private Sub ToolStripButton15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_PRECIOS.Click
+    Private Sub CMD_PRECIOS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_PRECIOS.Click
         CARGAR_PANTALLA(FRM_REFERENCIAS, False)
     End Sub
 
-    Private Sub ToolStripButton16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_FACTURAS.Click
+    Private Sub CMD_FACTURAS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_FACTURAS.Click
         CARGAR_PANTALLA(FRM_FACTURAS, False)
     End Sub
 
-    Private Sub ToolStripButton18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_PRESUPUESTOS.Click
+    Private Sub CMD_PRESUPUESTOS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_PRESUPUESTOS.Click
         CARGAR_PANTALLA(FRM_PRESUPUESTOS, False)
     End Sub
 
-    Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_VENCIMIENTOS.Click
+    Private Sub CMD_VENCIMIENTOS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_VENCIMIENTOS.Click
         CARGAR_PANTALLA(FRM_VENCIMIENTOS, False)
     End Sub
 
-    Private Sub ToolStripButton17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_GASTOS.Click
+    Private Sub CMD_GASTOS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_GASTOS.Click
         CARGAR_PANTALLA(FRM_GASTOS, False)
     End Sub
 
-    Private Sub ToolStripButton20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_TOTAL_CAJA.Click
+    Private Sub CMD_TOTAL_CAJA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_TOTAL_CAJA.Click
         FRM_TOTAL_CAJA.ShowDialog()
     End Sub
 
-    Private Sub ToolStripButton19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_SMS.Click
+    Private Sub CMD_SMS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_SMS.Click
         CARGAR_PANTALLA(FRM_SMS, False)
     End Sub
 
