@@ -3,10 +3,14 @@ Imports System.Data.SqlClient
 
 Module MOD_ACCESO_DATOS
 
-    Public Function SQL_QUERY(ByVal STR_QUERY As String) As Boolean
+    Public Function SQL_QUERY(ByVal STR_QUERY As String, Optional ByVal CADENA_CONEXION As String = "") As Boolean
         'EJECUTA INSTRUCCIONES QUE NO DEVUELVEN NINGÚN RESULTADO (ALTER,UPDATE, ETC..) 
         'EN CASO DE ERROR DEVUELVE FALSE
-        Dim CN As New OleDbConnection(STR_CADENA_CONEXION)
+        If CADENA_CONEXION = "" Then
+            CADENA_CONEXION = STR_CADENA_CONEXION
+        End If
+
+        Dim CN As New OleDbConnection(CADENA_CONEXION)
         Dim CM As New OleDbCommand(STR_QUERY, CN)
         Try
             CN.Open()
@@ -303,12 +307,7 @@ Module MOD_ACCESO_DATOS
                 If BLN_AUTONUMERICO Then
                     If LNG_SCALAR("SELECT COUNT(*) FROM DBO." & STR_TABLA, CADENA_CONEXION) = 0 Then
                         'Si las autonumericas estan a cero se limpia la tabla
-                        Try
-                            CM = New OleDbCommand("TRUNCATE TABLE " & STR_TABLA, CN)
-                            CM.ExecuteNonQuery()
-                        Catch EX As OleDbException
-                            MsgBox(EX.Message)
-                        End Try
+                        SQL_QUERY("TRUNCATE TABLE " & STR_TABLA, CADENA_CONEXION)
                         Return 1
                     End If
                 End If
