@@ -454,6 +454,7 @@ Public Class FRM_FACTURAS_DETALLE
                         End If
                     Else
                         MsgBox("ERROR ARCHIVANDO LOS DATOS DE LAS LINEAS DE LA FACTURA ...", MsgBoxStyle.Exclamation)
+                        INT_ACCION = 1 'LA CABECERA YA ESTA GUARDADA: AL VOLVER A GUARDAR SE ACTUALIZA
                         Return False
 
                     End If
@@ -1061,6 +1062,7 @@ Public Class FRM_FACTURAS_DETALLE
 
         If Not SQL_QUERY(SQL_FORM) Then
             MsgBox("ERROR ARCHIVANDO LOS DATOS DE LAS CABECERAS DE LA FACTURA ...", MsgBoxStyle.Exclamation)
+            LID_LOCAL = ID_ACTUAL
             GUARDAR_FACTURA = False
             Exit Function
         End If
@@ -1073,6 +1075,7 @@ Public Class FRM_FACTURAS_DETALLE
         SQL_FORM = SQL_FORM & " SELECT " & LID_LOCAL & ", SUMA, DTO, BASE_IMP, IVA, TOTAL FROM TBL_FACTURAS_TOTALES WHERE ID_FACTURA = " & ID_ACTUAL
         If Not SQL_QUERY(SQL_FORM) Then
             MsgBox("ERROR ARCHIVANDO LOS DATOS DE LOS TOTALES DE LA FACTURA ...", MsgBoxStyle.Exclamation)
+            LID_LOCAL = ID_ACTUAL
             GUARDAR_FACTURA = False
             Exit Function
         End If
@@ -1083,6 +1086,7 @@ Public Class FRM_FACTURAS_DETALLE
 
         If Not SQL_QUERY(SQL_FORM) Then
             MsgBox("ERROR ARCHIVANDO LOS DATOS DE LAS LINEAS DE LA FACTURA ...", MsgBoxStyle.Exclamation)
+            LID_LOCAL = ID_ACTUAL
             GUARDAR_FACTURA = False
             Exit Function
         End If
@@ -1112,6 +1116,7 @@ Public Class FRM_FACTURAS_DETALLE
 
         If Not SQL_QUERY(SQL_FORM) Then
             MsgBox("ERROR ARCHIVANDO LOS DATOS DE LAS CABECERAS DEL TICKET ...", MsgBoxStyle.Exclamation)
+            LID_LOCAL = ID_ACTUAL
             GUARDAR_ABONO = False
             Exit Function
         End If
@@ -1124,6 +1129,7 @@ Public Class FRM_FACTURAS_DETALLE
         SQL_FORM = SQL_FORM & " SELECT " & LID_LOCAL & ", SUMA * -1, DTO * -1, BASE_IMP * -1, IVA * -1, TOTAL * -1 FROM TBL_FACTURAS_TOTALES WHERE ID_FACTURA = " & ID_ACTUAL
         If Not SQL_QUERY(SQL_FORM) Then
             MsgBox("ERROR ARCHIVANDO LOS DATOS DE LOS TOTALES DE LA FACTURA ...", MsgBoxStyle.Exclamation)
+            LID_LOCAL = ID_ACTUAL
             GUARDAR_ABONO = False
             Exit Function
         End If
@@ -1135,6 +1141,7 @@ Public Class FRM_FACTURAS_DETALLE
 
         If Not SQL_QUERY(SQL_FORM) Then
             MsgBox("ERROR ARCHIVANDO LOS DATOS DE LAS LINEAS DEL TICKET ...", MsgBoxStyle.Exclamation)
+            LID_LOCAL = ID_ACTUAL
             GUARDAR_ABONO = False
             Exit Function
         End If
@@ -1147,6 +1154,7 @@ Public Class FRM_FACTURAS_DETALLE
             SQL_FORM = "UPDATE TBL_REFERENCIAS SET STOCK = " & LNG_SALDO + LNG_CANTIDAD & " WHERE ID = " & LNG_REFERENCIA & " AND MARCA <> 'SERVICIOS'"
             If Not SQL_QUERY(SQL_FORM) Then
                 MsgBox("ERROR ACTUALIZANDO EL STOCK", MsgBoxStyle.Exclamation)
+                LID_LOCAL = ID_ACTUAL
                 GUARDAR_ABONO = False
                 Exit Function
             End If

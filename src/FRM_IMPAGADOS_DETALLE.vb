@@ -504,9 +504,8 @@ Public Class FRM_IMPAGADOS_DETALLE
 
             Case 2
 
-                ' From here on LID_LOCAL is the debt id, and later saves from this form take the
-                ' update branch only if INT_ACCION is changed. INT_ACCION stays 2, so the next
-                ' save runs as a new insert again.
+                ' From here on LID_LOCAL is the debt id. If a line then fails, INT_ACCION becomes 1
+                ' (below), so saving again updates this debt.
                 LID_LOCAL = OBTENER_ID("TBL_DEUDAS", "ID", False, "")
 
                 SQL_FORM = "INSERT INTO TBL_DEUDAS (FECHA_IMPAGO, ID_CLIENTE, CONCEPTO, IMPORTE, PAGADO, PENDIENTE, RECIBIDO, ENTREGADO, COMPLETADO, DEUDA, ELIMINADO)"
@@ -575,6 +574,7 @@ Public Class FRM_IMPAGADOS_DETALLE
 
                     If SQL_QUERY(SQL_FORM) = False Then
                         MsgBox("ERROR ARCHIVANDO LOS DATOS DE LAS LINEAS DE LA DEUDA ...", MsgBoxStyle.Exclamation)
+                        INT_ACCION = 1
                         Return False
                     End If
 

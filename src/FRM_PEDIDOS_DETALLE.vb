@@ -264,6 +264,7 @@ Public Class FRM_PEDIDOS_DETALLE
                         End If
                     Else
                         MsgBox("ERROR ARCHIVANDO LOS DATOS DE LAS LINEAS DEL PEDIDO ...", MsgBoxStyle.Exclamation)
+                        INT_ACCION = 1 'LA CABECERA YA ESTA GUARDADA: AL VOLVER A GUARDAR SE ACTUALIZA
                         Exit Sub
                     End If
                 Next

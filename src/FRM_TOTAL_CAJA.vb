@@ -152,7 +152,7 @@ Public Class FRM_TOTAL_CAJA
 
         ' Values bind by position, so VISAS and METALICO get the ID > 0 counts for FPAGO 2 and 1,
         ' NFACTURAS all ID > 0 rows, GASTOS and INGRESOS the ID = 0 sums for TIPO 2 and 1, TOTAL8
-        ' the IVA = 3 sum and TOTAL18 the IVA = 4 sum.
+        ' the IVA = 4 sum and TOTAL18 the IVA = 3 sum.
         SQL_FORM = "INSERT INTO TBL_FACTURAS_SUBTOTALES (FECHA_INICIO, FECHA_FIN, VISAS, METALICO, NFACTURAS, GASTOS, INGRESOS, TOTAL, TOTAL8, TOTAL18) VALUES ("
         SQL_FORM = SQL_FORM & SQL_FORMATO(MV_FECHA_INICIO.Value.ToShortDateString, 1) & ","
         SQL_FORM = SQL_FORM & SQL_FORMATO(MV_FECHA_FIN.Value.ToShortDateString, 1) & ","
@@ -162,8 +162,8 @@ Public Class FRM_TOTAL_CAJA
         SQL_FORM = SQL_FORM & SQL_FORMATO(DBL_METALICO_GASTOS.ToString, 2) & ","
         SQL_FORM = SQL_FORM & SQL_FORMATO(DBL_METALICO_INGRESOS.ToString, 2) & ","
         SQL_FORM = SQL_FORM & SQL_FORMATO(DBL_GASTOS_TOTAL.ToString, 2) & ","
-        SQL_FORM = SQL_FORM & SQL_FORMATO(DBL_TOTAL18_INGRESOS.ToString, 2) & ","
-        SQL_FORM = SQL_FORM & SQL_FORMATO(DBL_TOTAL8_INGRESOS.ToString, 2) & ")"
+        SQL_FORM = SQL_FORM & SQL_FORMATO(DBL_TOTAL8_INGRESOS.ToString, 2) & ","
+        SQL_FORM = SQL_FORM & SQL_FORMATO(DBL_TOTAL18_INGRESOS.ToString, 2) & ")"
         If Not SQL_QUERY(SQL_FORM) Then
             MsgBox("NO SE HA PODIDO ACTUALIZAR LOS CAMPOS EN LA TABLA TEMPORAL DE IMPRESION")
             Exit Sub

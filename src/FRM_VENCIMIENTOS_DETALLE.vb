@@ -351,6 +351,7 @@ Public Class FRM_VENCIMIENTOS_DETALLE
                     SQL_FORM &= SQL_FORMATO(GRID_LINEAS.Item(4, i).Value.ToString, 2) & ",0)"
                     If SQL_QUERY(SQL_FORM) = False Then
                         MsgBox("ERROR ARCHIVANDO LOS DATOS DE LAS LINEAS DEL VENCIMIENTO ...", MsgBoxStyle.Exclamation)
+                        INT_ACCION = 1 'LA CABECERA YA ESTA GUARDADA: AL VOLVER A GUARDAR SE ACTUALIZA
                         Exit Sub
                     End If
                 Next

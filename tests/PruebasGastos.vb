@@ -105,9 +105,36 @@ Public Class PruebasGastos
     End Sub
 
     <Fact>
+    Public Sub Deuda_nueva_que_falla_al_guardar_una_linea_se_guarda_una_sola_vez()
+        SQL_QUERY("INSERT INTO TBL_CLIENTES (CODIGO, NOMBRE, ELIMINADO) VALUES ('00001', 'EVA', 0)")
+        Dim RELOJ = ContestarMensajes()
+        AlAbrir(Of FRM_IMPAGADOS_DETALLE)(Sub(D)
+                                              D.TXT_CONCEPTO.Text = "GAFAS"
+                                              D.GRID_LINEAS.Rows.Add(Nothing, "0", "", "GAFAS", "1", "50,00 €", "IVA 21%", "0", "1")
+                                              D.GRID_LINEAS.CurrentCell = D.GRID_LINEAS(4, 0)
+                                              D.GRID_LINEAS.BeginEdit(True)
+                                              D.GRID_LINEAS.EndEdit()
+                                              ' La base de datos no deja guardar las líneas la primera vez.
+                                              SQL_QUERY("ALTER TABLE TBL_DEUDAS_LINEAS RENAME TO TBL_FALLO")
+                                              Pulsar(D.CMD_GUARDAR)
+                                              SQL_QUERY("ALTER TABLE TBL_FALLO RENAME TO TBL_DEUDAS_LINEAS")
+                                              Pulsar(D.CMD_GUARDAR)
+                                          End Sub)
+        Global.ERP_OPTICAS.My.MyProject.Forms.FRM_IMPAGADOS_DETALLE.Ficha(2, 2)
+        RELOJ.Stop()
+        Assert.Contains("ERROR ARCHIVANDO LOS DATOS DE LAS LINEAS DE LA DEUDA ...", MENSAJES)
+        Assert.Equal(1L, LNG_SCALAR("SELECT COUNT(*) FROM TBL_DEUDAS"))
+        Assert.Equal(50.0, DBL_SCALAR("SELECT IMPORTE FROM TBL_DEUDAS"))
+        Assert.Equal(1L, LNG_SCALAR("SELECT COUNT(*) FROM TBL_DEUDAS_LINEAS WHERE ELIMINADO = 0"))
+    End Sub
+
+    <Fact>
     Public Sub Total_de_caja_de_hoy_por_forma_de_pago()
         SQL_QUERY("INSERT INTO TBL_FACTURAS_CABECERAS (NUMERO, FECHA, CLIENTE, TIPO, FPAGO, DEUDA, ELIMINADO) VALUES ('00000001', DATE(), 1, 2, 2, 0, 0)")
         SQL_QUERY("INSERT INTO TBL_FACTURAS_TOTALES (ID_FACTURA, SUMA, DTO, BASE_IMP, IVA, TOTAL) VALUES (1, 252.4, 24.2, 190, 38.2, 228.2)")
+        ' Una línea al tipo general (IVA 3, antes 18%) y otra al reducido (IVA 4, antes 8%).
+        SQL_QUERY("INSERT INTO TBL_FACTURAS_LINEAS (ID_FACTURA, CANTIDAD, PRECIO, IVA, DESCUENTO, ELIMINADO) VALUES (1, 1, 200, 3, 0, 0)")
+        SQL_QUERY("INSERT INTO TBL_FACTURAS_LINEAS (ID_FACTURA, CANTIDAD, PRECIO, IVA, DESCUENTO, ELIMINADO) VALUES (1, 1, 28.2, 4, 0, 0)")
         SQL_QUERY("INSERT INTO TBL_FACTURAS_CABECERAS (NUMERO, FECHA, CLIENTE, TIPO, FPAGO, DEUDA, ELIMINADO) VALUES ('00000002', DATE() - 1, 1, 2, 1, 0, 0)")
         SQL_QUERY("INSERT INTO TBL_FACTURAS_TOTALES (ID_FACTURA, SUMA, DTO, BASE_IMP, IVA, TOTAL) VALUES (2, 10, 0, 10, 0, 10)")
         Dim G = Global.ERP_OPTICAS.My.MyProject.Forms.FRM_GASTOS
@@ -124,6 +151,7 @@ Public Class PruebasGastos
         Assert.Equal({"1", "228,20 €", "0", "2", "50,00 €", "278,20 €"}, {C.TXT_CI_VISAS.Text, C.TXT_TI_VISAS.Text, C.TXT_CI_METALICO.Text, C.TXT_CG_METALICO.Text, C.TXT_TG_METALICO.Text, C.TXT_TOTAL.Text})
         Assert.Equal(3, C.GRID_CAJA.Rows.Cast(Of DataGridViewRow).Count(Function(R) Not R.IsNewRow))
         Assert.Equal(278.2, Math.Round(DBL_SCALAR("SELECT TOTAL FROM TBL_FACTURAS_SUBTOTALES"), 2))
+        Assert.Equal("28,2 200", DBL_SCALAR("SELECT TOTAL8 FROM TBL_FACTURAS_SUBTOTALES") & " " & DBL_SCALAR("SELECT TOTAL18 FROM TBL_FACTURAS_SUBTOTALES"))
         C.Dispose()
     End Sub
 End Class

@@ -125,6 +125,28 @@ Public Class PruebasVentas
     End Sub
 
     <Fact>
+    Public Sub Presupuesto_guardado_tras_fallar_su_ticket_sigue_siendo_el_mismo()
+        SQL_QUERY("INSERT INTO TBL_FACTURAS_CABECERAS (NUMERO, FECHA, CLIENTE, TIPO, FPAGO, DEUDA, ELIMINADO) VALUES ('00000001', DATE(), 1, 2, 1, 0, 0)")
+        SQL_QUERY("INSERT INTO TBL_PRESUPUESTOS_CABECERAS (NUMERO, FECHA, CLIENTE, ELIMINADO) VALUES ('00000001', DATE(), 1, 0)")
+        SQL_QUERY("INSERT INTO TBL_PRESUPUESTOS_LINEAS (ID_PRESUPUESTO, ID_REFERENCIA, COD_REFERENCIA, DESCRIPCION, CANTIDAD, PRECIO, IVA, DESCUENTO, EMPLEADO, ELIMINADO) VALUES (1, " & LID_GAFAS & ", 'G1', 'GAFAS', 1, 121, 3, 0, 1, 0)")
+        Dim RELOJ = ContestarMensajes()
+        AlAbrir(Of FRM_PRESUPUESTOS_DETALLE)(Sub(D)
+                                                 ' La base de datos no deja copiar las líneas al ticket.
+                                                 SQL_QUERY("ALTER TABLE TBL_FACTURAS_LINEAS RENAME TO TBL_FALLO")
+                                                 Pulsar(D.CMD_CREAR_TICKET)
+                                                 SQL_QUERY("ALTER TABLE TBL_FALLO RENAME TO TBL_FACTURAS_LINEAS")
+                                                 D.CMB_CLIENTE.SelectedValue = LID_CLIENTE
+                                                 Pulsar(D.CMD_GUARDAR)
+                                                 If Not D.IsDisposed Then Pulsar(D.CMD_SALIR)
+                                             End Sub)
+        Global.ERP_OPTICAS.My.MyProject.Forms.FRM_PRESUPUESTOS_DETALLE.Ficha(1, 1)
+        RELOJ.Stop()
+        Assert.Contains("ERROR GUARDANDO EL TICKET A PARTIR DEL PRESUPUESTO", MENSAJES)
+        Assert.Equal(LID_CLIENTE, LNG_SCALAR("SELECT CLIENTE FROM TBL_PRESUPUESTOS_CABECERAS WHERE ID = 1"))
+        Assert.Equal(1L, LNG_SCALAR("SELECT COUNT(*) FROM TBL_PRESUPUESTOS_LINEAS WHERE ELIMINADO = 0"))
+    End Sub
+
+    <Fact>
     Public Sub Lista_por_tipo_y_busqueda_y_solo_el_ultimo_ticket_se_borra()
         Dim F = Global.ERP_OPTICAS.My.MyProject.Forms
         SQL_QUERY("INSERT INTO TBL_CLIENTES (CODIGO, NOMBRE, ELIMINADO) VALUES ('00002', 'LUIS', 0)")
